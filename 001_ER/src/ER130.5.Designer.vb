@@ -1,0 +1,57 @@
+Partial Class ER130
+    Inherits BaseForm
+
+    Friend WithEvents btnBack As navi_app.common.ShadowButton
+    Friend WithEvents pnlPage1Top As Panel
+    Friend WithEvents txtName As TextBox
+    Friend WithEvents btnRegistration As navi_app.common.ShadowButton
+    Friend WithEvents btnOutput As navi_app.common.ShadowButton
+    Friend WithEvents btnPrevious As navi_app.common.ShadowButton
+    Friend WithEvents btnNext As navi_app.common.ShadowButton
+    Friend WithEvents txtKatashiki As TextBox
+    Friend WithEvents txtShadaiNo As TextBox
+    Friend WithEvents pnlPage1Bottom As Panel
+    Friend WithEvents Label17 As Label
+    Friend WithEvents txtSohaikiryo As TextBox
+    Friend WithEvents Label16 As Label
+    Friend WithEvents txtGendokiKatashiki As TextBox
+    Friend WithEvents cmbYoto As ComboBox
+    Friend WithEvents Label21 As Label
+    Friend WithEvents cmbTani As ComboBox
+    Friend WithEvents Label8 As Label
+    Friend WithEvents Label22 As Label
+    Friend WithEvents Label23 As Label
+    Friend WithEvents Label27 As Label
+    Friend WithEvents Label25 As Label
+    Friend WithEvents cmbNenryoShurui As ComboBox
+    Friend WithEvents Label15 As Label
+    Friend WithEvents lblPage As Label
+    Friend WithEvents Label29 As Label
+    Friend WithEvents cmbKojikusu As ComboBox
+    Friend WithEvents cmbZenjikusu As ComboBox
+    Friend WithEvents Label30 As Label
+    Friend WithEvents Label34 As Label
+    Friend WithEvents cmbShubetsu As ComboBox
+    Friend WithEvents Label7 As Label
+    Friend WithEvents cmbGendokiKatashikiCd As ComboBox
+    Friend WithEvents cmbKatashikiCd As ComboBox
+    Friend WithEvents cmbShadaiNoCd As ComboBox
+    Friend WithEvents lblGendokiKatashikiCd As Label
+    Friend WithEvents lblShadaiNoCd As Label
+    Friend WithEvents txtKanriNo As TextBox
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Label6 As Label
+    Friend WithEvents txtAddress As TextBox
+    Friend WithEvents txtTel As TextBox
+    Friend WithEvents Label2 As Label
+    Friend WithEvents pnlPage2 As Panel
+    Friend WithEvents pnlPage3 As Panel
+    Friend WithEvents Label60 As Label
+    Friend WithEvents btnCsv As navi_app.common.ShadowButton
+    Friend WithEvents txtShataiKeijoCd As TextBox
+    Friend WithEvents txtShameiCd As TextBox
+    Friend WithEvents lblLimit As Label
+    Friend WithEvents lblWheelbaseCal As Label
+    Friend WithEvents cmbOverHangJudg As ComboBox
+    Friend WithEvents Label13 As Label
+End Class

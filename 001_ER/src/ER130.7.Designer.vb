@@ -1,0 +1,56 @@
+Partial Class ER130
+    Inherits BaseForm
+
+    Friend WithEvents Label106 As System.Windows.Forms.Label
+    Friend WithEvents Label107 As System.Windows.Forms.Label
+    Friend WithEvents Label108 As System.Windows.Forms.Label
+    Friend WithEvents txtCapacity As System.Windows.Forms.TextBox
+    Friend WithEvents txtKCapacity As System.Windows.Forms.TextBox
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Label109 As System.Windows.Forms.Label
+    Friend WithEvents Label110 As System.Windows.Forms.Label
+    Friend WithEvents txtCapacityF As System.Windows.Forms.TextBox
+    Friend WithEvents txtKCapacityF As System.Windows.Forms.TextBox
+    Friend WithEvents TableLayoutPanel5 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents txtCarWeightTotal As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents lblF2HoseiTotal As System.Windows.Forms.Label
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents Label113 As System.Windows.Forms.Label
+    Friend WithEvents Label114 As System.Windows.Forms.Label
+    Friend WithEvents txtCapacityTotal As System.Windows.Forms.TextBox
+    Friend WithEvents txtKCapacityTotal As System.Windows.Forms.TextBox
+    Friend WithEvents TableLayoutPanel22 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel23 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents txtCarWeightR As System.Windows.Forms.TextBox
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents lblF2HoseiR As System.Windows.Forms.Label
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents Label111 As System.Windows.Forms.Label
+    Friend WithEvents Label112 As System.Windows.Forms.Label
+    Friend WithEvents txtCapacityR As System.Windows.Forms.TextBox
+    Friend WithEvents txtKCapacityR As System.Windows.Forms.TextBox
+    Friend WithEvents TableLayoutPanel4 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel24 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents txtCarWeightF As System.Windows.Forms.TextBox
+    Friend WithEvents txtCarWeightFF As System.Windows.Forms.TextBox
+    Friend WithEvents txtCarWeightFR As System.Windows.Forms.TextBox
+    Friend WithEvents Label61 As System.Windows.Forms.Label
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents txtCapacityChild As System.Windows.Forms.TextBox
+    Friend WithEvents TableLayoutPanel6 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TableLayoutPanel8 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents txtKyoyogendoTotal As System.Windows.Forms.TextBox
+    Friend WithEvents Panel14 As System.Windows.Forms.Panel
+    Friend WithEvents lblTireFukaRR As System.Windows.Forms.Label
+    Friend WithEvents Label136 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,49 @@
+Partial Class ER150
+    Inherits BaseForm
+
+    Friend WithEvents txtSerial3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtShamei3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtShameiCd3 As System.Windows.Forms.TextBox
+    Friend WithEvents cmbShokken3 As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbKatashiki3 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblShokken2 As System.Windows.Forms.Label
+    Friend WithEvents cmbNR2 As System.Windows.Forms.ComboBox
+    Friend WithEvents txtSerial2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtShamei2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtShameiCd2 As System.Windows.Forms.TextBox
+    Friend WithEvents cmbShokken2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbKatashiki2 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblShokken1 As System.Windows.Forms.Label
+    Friend WithEvents cmbNR1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtSerial1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtShamei1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtShameiCd1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtShadaiNo As System.Windows.Forms.TextBox
+    Friend WithEvents pnlPage2Top As System.Windows.Forms.Panel
+    Friend WithEvents lblShokken14 As System.Windows.Forms.Label
+    Friend WithEvents cmbNR14 As System.Windows.Forms.ComboBox
+    Friend WithEvents txtSerial14 As System.Windows.Forms.TextBox
+    Friend WithEvents txtShamei14 As System.Windows.Forms.TextBox
+    Friend WithEvents txtShameiCd14 As System.Windows.Forms.TextBox
+    Friend WithEvents cmbShokken14 As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbKatashiki14 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblShokken13 As System.Windows.Forms.Label
+    Friend WithEvents cmbNR13 As System.Windows.Forms.ComboBox
+    Friend WithEvents txtSerial13 As System.Windows.Forms.TextBox
+    Friend WithEvents txtShamei13 As System.Windows.Forms.TextBox
+    Friend WithEvents txtShameiCd13 As System.Windows.Forms.TextBox
+    Friend WithEvents cmbShokken13 As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbKatashiki13 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblShokken12 As System.Windows.Forms.Label
+    Friend WithEvents cmbNR12 As System.Windows.Forms.ComboBox
+    Friend WithEvents txtSerial12 As System.Windows.Forms.TextBox
+    Friend WithEvents txtShamei12 As System.Windows.Forms.TextBox
+    Friend WithEvents txtShameiCd12 As System.Windows.Forms.TextBox
+    Friend WithEvents cmbShokken12 As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbKatashiki12 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblShokken11 As System.Windows.Forms.Label
+    Friend WithEvents cmbNR11 As System.Windows.Forms.ComboBox
+    Friend WithEvents txtSerial11 As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,349 @@
+Imports System
+Imports System.Drawing
+Imports System.Drawing.Drawing2D
+Imports System.Windows.Forms
+''' -------------------------------------------------------------
+''' <summary>
+'''  影付きボタン
+''' </summary>
+''' -------------------------------------------------------------
+Public Class ShadowButton
+    Inherits Button
+
+    ''' <summary>
+    ''' Leave and Enter paint the same way, so only Down changes the look. The field starts at Leave
+    ''' (0).
+    ''' </summary>
+    Private Enum MouseState
+        Leave = 0                               ''//マウスがコントロール内に存在していない
+        Enter = 1                               ''//マウスがコントロール内に存在している
+        Down = 2                                ''//マウスがコントロール内でダウンが発生している。
+    End Enum
+    Private ReadOnly log4 As log4net.ILog =
+        log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
+    Private drawMouseState As MouseState
+    Private _BackColor As Color
+    Private _TextAlign As ContentAlignment
+    Private _Alignment As Integer
+    Private _LineAlignment As Integer
+    Private _OnBackColor, _OnShadowLight, _OnShadowDark As Integer
+    Private _OffBackColor, _OffShadowLight, _OffShadowDark As Integer
+    Private _DisableForeColor, _DisableForeShadowColor As Integer
+    Private _Elevate As Integer
+
+    '/// -------------------------------------------------------------
+    '''<summary>
+    '''  コンストラクタ
+    '''</summary>
+    '''/// -------------------------------------------------------------
+    Public Sub New()
+        log4.Info("開始")
+
+        SetStyle(ControlStyles.Opaque, False)
+
+        ' Parent is Nothing during construction, so the getter yields DefaultBackColor.
+        MyBase.BackColor = BackColor
+        ' This self-assignment runs the setter, which fills the derived colours and sets _Elevate
+        ' to 3. Without it every derived colour stays 0, which Color.FromArgb turns into
+        ' transparent black. From here on _BackColor is no longer Empty.
+        BackColor = BackColor
+
+        MyBase.TextAlign = TextAlign
+        ' This self-assignment fills _Alignment and _LineAlignment. Left at 0, both would mean
+        ' StringAlignment.Near, which puts the text top-left.
+        TextAlign = TextAlign
+        log4.Info("終了")
+    End Sub
+
+    '/// -------------------------------------------------------------
+    '''<summary>
+    '''  ペイント
+    '''</summary>
+    '''/// -------------------------------------------------------------
+    Protected Overrides Sub OnPaint(ByVal pevent As PaintEventArgs)
+        ' The whole button is painted here, because the base OnPaint is never called.
+        Dim elevateRange As Integer
+
+        pevent.Graphics.SmoothingMode = SmoothingMode.AntiAlias
+        ' The rectangle is one pixel smaller than the client area so that lines drawn out to Width
+        ' and Height stay visible. A 75x23 button draws out to x 74 and y 22.
+        Dim drawRectangle As New Rectangle(0, 0, Me.ClientRectangle.Width - 1, Me.ClientRectangle.Height - 1)
+        Dim drawBrush As New Pen(Color.FromArgb(BackColor.ToArgb))
+        Select Case (drawMouseState)
+            Case MouseState.Leave, MouseState.Enter
+                ''//通常ボタンの場合 or マウスポインタがコントロール内に入った場合
+
+                ''//コントロールの背景色
+                Using backBrush As New SolidBrush(Color.FromArgb(_OnBackColor))
+                    pevent.Graphics.FillRectangle(backBrush, drawRectangle)
+                End Using
+
+                ''//コントロールの影色
+                Using shadowLightPen As New Pen(Color.FromArgb(_OnShadowLight)),
+                        shadowDarkPen As New Pen(Color.FromArgb(_OnShadowDark))
+                    ' The loop is inclusive, so _Elevate 3 draws bands 0 to 3, a bevel four pixels
+                    ' deep. Light top and left edges with dark bottom and right edges give the
+                    ' raised look.
+                    For elevateRange = 0 To _Elevate
+                        pevent.Graphics.DrawLine(shadowLightPen, drawRectangle.Left, drawRectangle.Top + elevateRange, drawRectangle.Width - elevateRange, drawRectangle.Left + elevateRange)
+                        pevent.Graphics.DrawLine(shadowLightPen, drawRectangle.Left + elevateRange, drawRectangle.Top, drawRectangle.Left + elevateRange, drawRectangle.Height - elevateRange)
+                        pevent.Graphics.DrawLine(shadowDarkPen, drawRectangle.Left + elevateRange, drawRectangle.Height - elevateRange, drawRectangle.Width, drawRectangle.Height - elevateRange)
+                        pevent.Graphics.DrawLine(shadowDarkPen, drawRectangle.Width - elevateRange, drawRectangle.Top + elevateRange, drawRectangle.Width - elevateRange, drawRectangle.Height)
+                    Next
+                End Using
+            Case MouseState.Down
+                ''//ボタンが押された場合
+
+                ''//コントロールの影色（押下時に表示する色を反転）
+                ''//コントロールの背景色
+                Using backBrush As New SolidBrush(Color.FromArgb(_OffBackColor))
+                    pevent.Graphics.FillRectangle(backBrush, drawRectangle)
+                End Using
+
+                ''//コントロールの影色
+                Using shadowLightPen As New Pen(Color.FromArgb(_OffShadowLight)),
+                        shadowDarkPen As New Pen(Color.FromArgb(_OffShadowDark))
+                    ' These are the same bands with the pens swapped, so the button looks sunken
+                    ' while pressed.
+                    For elevateRange = 0 To _Elevate
+                        pevent.Graphics.DrawLine(shadowDarkPen, drawRectangle.Left, drawRectangle.Top + elevateRange, drawRectangle.Width - elevateRange, drawRectangle.Left + elevateRange)
+                        pevent.Graphics.DrawLine(shadowDarkPen, drawRectangle.Left + elevateRange, drawRectangle.Top, drawRectangle.Left + elevateRange, drawRectangle.Height - elevateRange)
+                        pevent.Graphics.DrawLine(shadowLightPen, drawRectangle.Left + elevateRange, drawRectangle.Height - elevateRange, drawRectangle.Width, drawRectangle.Height - elevateRange)
+                        pevent.Graphics.DrawLine(shadowLightPen, drawRectangle.Width - elevateRange, drawRectangle.Top + elevateRange, drawRectangle.Width - elevateRange, drawRectangle.Height)
+                    Next
+                End Using
+        End Select
+
+        ''//フォーカスがある場合
+        If (Me.Focused) Then
+            ''//フォーカス枠
+            Using boofo As New Pen(Color.Gray)
+                Dim focusRectangle = drawRectangle
+                ' Shrinking by _Elevate + 1 on each side keeps the focus frame inside the bevel. A
+                ' 74x22 rectangle becomes 66x14 at (4,4).
+                focusRectangle.Inflate(0 - (_Elevate + 1), 0 - (_Elevate + 1))
+                ControlPaint.DrawFocusRectangle(pevent.Graphics, focusRectangle)
+            End Using
+        End If
+
+        ''//テキスト
+        Using sf As New StringFormat
+            sf.Alignment = _Alignment
+            sf.LineAlignment = _LineAlignment
+            Dim textRectangle As Rectangle = Me.ClientRectangle
+            Select Case (drawMouseState)
+                Case MouseState.Leave, MouseState.Enter
+                Case MouseState.Down
+                    ' While pressed, the text moves one pixel down-right to match the sunken
+                    ' bevel.
+                    textRectangle.X += 1
+                    textRectangle.Y += 1
+            End Select
+            If (False = Me.Enabled) Then
+                ''//コントロールが無効の場合、コントロールの影色
+                textRectangle.X += 1
+                textRectangle.Y += 1
+                Using shadowBrush As New SolidBrush(CType(IIf(Me.Enabled, Me.ForeColor, Color.FromArgb(_DisableForeShadowColor)), Color))
+                    pevent.Graphics.DrawString(Me.Text, Me.Font, shadowBrush, textRectangle, sf)
+                End Using
+                ' Undoing the offset keeps the main text at its pressed or unpressed position.
+                textRectangle.X -= 1
+                textRectangle.Y -= 1
+            End If
+            ' While disabled, the text colour is derived from the background, so ForeColor has no
+            ' effect.
+            Using foreBrush As New SolidBrush(CType(IIf(Me.Enabled, Me.ForeColor, Color.FromArgb(_DisableForeColor)), Color))
+                pevent.Graphics.DrawString(Me.Text, Me.Font, foreBrush, textRectangle, sf)
+            End Using
+        End Using
+    End Sub
+
+    '/// -------------------------------------------------------------
+    '''<summary>
+    '''  フォーカスを取得
+    '''</summary>
+    '''/// -------------------------------------------------------------
+    Protected Overrides Sub OnEnter(ByVal e As EventArgs)
+        MyBase.OnEnter(e)
+        Me.Invalidate()
+    End Sub
+
+    '/// -------------------------------------------------------------
+    '''<summary>
+    '''  フォーカスを失う
+    '''</summary>
+    '''/// -------------------------------------------------------------
+    Protected Overrides Sub OnLeave(ByVal e As EventArgs)
+        MyBase.OnLeave(e)
+        Me.Invalidate()
+    End Sub
+
+    '/// -------------------------------------------------------------
+    '''<summary>
+    '''  マウス入場
+    '''</summary>
+    '''/// -------------------------------------------------------------
+    Protected Overrides Sub OnMouseEnter(ByVal e As EventArgs)
+        MyBase.OnMouseEnter(e)
+        Me.Invalidate()
+    End Sub
+
+    '/// -------------------------------------------------------------
+    '''<summary>
+    '''  マウス離場
+    '''</summary>
+    '''/// -------------------------------------------------------------
+    Protected Overrides Sub OnMouseLeave(ByVal e As EventArgs)
+        MyBase.OnMouseLeave(e)
+        Me.Invalidate()
+    End Sub
+
+    '/// -------------------------------------------------------------
+    '''<summary>
+    '''  マウスボタン押下
+    '''</summary>
+    '''/// -------------------------------------------------------------
+    Protected Overrides Sub OnMouseDown(mevent As MouseEventArgs)
+        log4.Info("開始")
+        MyBase.OnMouseDown(mevent)
+        ' Only mouse down and mouse up change drawMouseState. Enter and leave just repaint.
+        drawMouseState = MouseState.Down
+        Me.Invalidate()
+        log4.Info("終了")
+    End Sub
+
+    '/// -------------------------------------------------------------
+    '''<summary>
+    '''  マウスボタン押上
+    '''</summary>
+    '''/// -------------------------------------------------------------
+    Protected Overrides Sub OnMouseUp(mevent As MouseEventArgs)
+        log4.Info("開始")
+        MyBase.OnMouseUp(mevent)
+        ' Releasing inside the client area returns to Enter, and outside returns to Leave. Both
+        ' show the raised look.
+        If (Me.ClientRectangle.Contains(mevent.Location)) Then
+            drawMouseState = MouseState.Enter
+        Else
+            drawMouseState = MouseState.Leave
+        End If
+        Me.Invalidate()
+        log4.Info("終了")
+    End Sub
+
+    '/// -------------------------------------------------------------
+    '''<summary>
+    '''  プロパティ　背景色
+    '''</summary>
+    '''/// -------------------------------------------------------------
+    Public Shadows Property BackColor As Color
+        Get
+            ' Color.Empty means unset. The colour then follows the parent, or DefaultBackColor
+            ' when there is no parent.
+            If _BackColor <> Color.Empty Then
+                Return _BackColor
+            End If
+            If Not (Me.Parent Is Nothing) Then
+                Return Me.Parent.BackColor
+            End If
+            Return DefaultBackColor
+        End Get
+        Set(value As Color)
+            With (New HSBtoRGB)
+                _BackColor = value
+                ' The shades read the getter rather than value, so Color.Empty is first resolved
+                ' to the parent or default colour.
+                _OnBackColor = BackColor.ToArgb()
+                ' Hue and saturation are kept and only brightness moves. The light shade is
+                ' brightness + 0.2, replaced by 0.98 past 1.0: 0.5 gives 0.7 and 0.9 gives 0.98.
+                _OnShadowLight = .RGB(BackColor.GetHue(), BackColor.GetSaturation(), IIf(1.0F < BackColor.GetBrightness() + 0.2F, 0.98F, BackColor.GetBrightness() + 0.2F))
+                ' The dark shade is brightness - 0.2, replaced by 0.02 below 0: 0.5 gives 0.3 and
+                ' 0.1 gives 0.02.
+                _OnShadowDark = .RGB(BackColor.GetHue(), BackColor.GetSaturation(), IIf(0.0F > BackColor.GetBrightness() - 0.2F, 0.02F, BackColor.GetBrightness() - 0.2F))
+                ' The pressed fill is brightness - 0.1, so 0.5 gives 0.4.
+                _OffBackColor = .RGB(BackColor.GetHue(), BackColor.GetSaturation(), IIf(0.0F > BackColor.GetBrightness() - 0.1F, 0.02F, BackColor.GetBrightness() - 0.1F))
+                ' The pressed shadow values equal the unpressed ones. OnPaint produces the sunken
+                ' look by swapping the pens instead.
+                _OffShadowLight = .RGB(BackColor.GetHue(), BackColor.GetSaturation(), IIf(1.0F < BackColor.GetBrightness() + 0.2F, 0.98F, BackColor.GetBrightness() + 0.2F))
+                _OffShadowDark = .RGB(BackColor.GetHue(), BackColor.GetSaturation(), IIf(0.0F > BackColor.GetBrightness() - 0.2F, 0.02F, BackColor.GetBrightness() - 0.2F))
+                ' Disabled text is brightness - 0.25, floored at 0.02, so 0.5 gives 0.25. Its
+                ' shadow is brightness + 0.1, capped at 0.98.
+                _DisableForeColor = .RGB(BackColor.GetHue(), BackColor.GetSaturation(), IIf(0.02F > BackColor.GetBrightness() - 0.25F, 0.02F, BackColor.GetBrightness() - 0.25F))
+                _DisableForeShadowColor = .RGB(BackColor.GetHue(), BackColor.GetSaturation(), IIf(0.98F < BackColor.GetBrightness() + 0.1F, 0.98F, BackColor.GetBrightness() + 0.1F))
+                ' _Elevate is set only here, so the bevel depth is 3 once the constructor has run.
+                _Elevate = 3
+            End With
+            Me.Invalidate()
+        End Set
+    End Property
+
+    '/// -------------------------------------------------------------
+    '''<summary>
+    '''  背景色をリセット
+    '''</summary>
+    '''/// -------------------------------------------------------------
+    Public Overrides Sub ResetBackColor()
+        ' Empty makes the getter follow the parent again, and the shades are recomputed from that
+        ' colour.
+        BackColor = Color.Empty
+    End Sub
+
+    ''' <summary>
+    ''' The Windows Forms designer finds this and ResetBackColor by name. BackColor is written out
+    ''' only when this returns True.
+    ''' </summary>
+    Private Function ShouldSerializeBackColor() As Boolean
+        log4.Info("開始")
+        log4.Debug(Replace("戻り値={0}", "{0}", (_BackColor <> Color.Empty).ToString))
+        Return _BackColor <> Color.Empty
+    End Function
+    '/// -------------------------------------------------------------
+    '''<summary>
+    '''  プロパティ　テキスト整列
+    '''</summary>
+    '''/// -------------------------------------------------------------
+    Public Shadows Property TextAlign As ContentAlignment
+        Get
+            ' ContentAlignment has no member with the value 0, so 0 means never set.
+            If _TextAlign <> 0 Then
+                Return _TextAlign
+            End If
+            Return ContentAlignment.MiddleCenter
+        End Get
+        Set(value As ContentAlignment)
+            _TextAlign = value
+            ' Left maps to Near, Center to Center and Right to Far.
+            Select Case value
+                Case ContentAlignment.BottomCenter,
+                     ContentAlignment.MiddleCenter,
+                     ContentAlignment.TopCenter
+                    _Alignment = StringAlignment.Center
+                Case ContentAlignment.BottomLeft,
+                    ContentAlignment.MiddleLeft,
+                    ContentAlignment.TopLeft
+                    _Alignment = StringAlignment.Near
+                Case ContentAlignment.BottomRight,
+                    ContentAlignment.MiddleRight,
+                    ContentAlignment.TopRight
+                    _Alignment = StringAlignment.Far
+            End Select
+            ' Top maps to Near, Middle to Center and Bottom to Far. A value outside the nine
+            ' members keeps the previous alignments.
+            Select Case (value)
+                Case ContentAlignment.BottomCenter,
+                    ContentAlignment.BottomLeft,
+                    ContentAlignment.BottomRight
+                    _LineAlignment = StringAlignment.Far
+                Case ContentAlignment.MiddleCenter,
+                    ContentAlignment.MiddleLeft,
+                    ContentAlignment.MiddleRight
+                    _LineAlignment = StringAlignment.Center
+                Case ContentAlignment.TopCenter,
+                    ContentAlignment.TopLeft,
+                    ContentAlignment.TopRight
+                    _LineAlignment = StringAlignment.Near
+            End Select
+            Me.Invalidate()
+        End Set
+    End Property
+End Class

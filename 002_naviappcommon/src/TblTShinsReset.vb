@@ -1,0 +1,4 @@
+Imports log4net
+Imports Oracle.DataAccess.Client
+Public Class TblTShinsReset
+End Class
