@@ -18,7 +18,7 @@ Public Class BarcodeReaderManager
 
 #Region "変数宣言"
     '共通処理ログ
-    Private ReadOnly log4 As ILog = LogManager.GetLogger(MethodBase.GetCurrentMethod().DeclaringType)
+    Private ReadOnly log4 As ILog = log4net.LogManager.GetLogger(MethodBase.GetCurrentMethod().DeclaringType)
 
     ''' <summary>COM ポート名</summary>
     Private Const cstSTR_COM_PROT_NAME As String = "COM"

@@ -462,6 +462,16 @@ Public NotInheritable Class CommonConst
     End Enum
 
     ''' <summary>
+    ''' パスワード変更・初期化の呼出元（端末の番号 Tanmatsu に合わせる）
+    ''' </summary>
+    Public Enum Password_Ketsugou As Long
+        Keisei = 1
+        K250 = 2
+        S = 3
+        J = 4
+    End Enum
+
+    ''' <summary>
     ''' STS_OFF is 2, not 0, so an unassigned State (0) is neither on nor off.
     ''' </summary>
     Public Enum State As Long
@@ -595,3 +605,18 @@ Public NotInheritable Class CommonConst
     End Sub
 
 End Class
+
+''' <summary>
+''' 車台番号同一性（0:一致せず 1:一致 Null:未チェック、Null は cstNULL_LONG で読まれる）
+''' </summary>
+Public Enum ShadaiDoitsuType As Long
+    SHADAI_MISHINSA = CommonConst.cstNULL_LONG
+End Enum
+
+''' <summary>
+''' 原動機型式同一（コードグループ C024：1・2・3、既定 2）
+''' </summary>
+Public Enum GendokiDoitsuType As Long
+    GENDOKI_MISHINSA = 2
+    GENDOKI_HATTEN_TEKKYO = 3
+End Enum

@@ -11,7 +11,7 @@ Imports log4net
 Public Class FormC300
 
     'ログ出力
-    Private ReadOnly log4 As ILog = LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
+    Private ReadOnly log4 As ILog = log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
 
     '定数定義
     Private Const cstME_TITLE As String = "不審車両・不適合車両警告"

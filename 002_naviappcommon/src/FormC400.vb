@@ -19,7 +19,7 @@ Public Class FormC400
     '---------------------------------------------------------------------
     '   定数定義
     ' ログクラス宣言
-    Private ReadOnly log4 As ILog = LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
+    Private ReadOnly log4 As ILog = log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
 
 
     'フォームキャプション

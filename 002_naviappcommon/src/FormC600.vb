@@ -41,7 +41,7 @@ Public Class FormC600
 
 #Region "クラス変数"
 
-    Private ReadOnly log4 As ILog = LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
+    Private ReadOnly log4 As ILog = log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
 
     Private m_strFormCaption As String = String.Empty
 

@@ -49,7 +49,7 @@ Public NotInheritable Class FormC901
     ''' ロガー
     ''' </summary>
     ''' <remarks></remarks>
-    Private Shared ReadOnly log4 As ILog = LogManager.GetLogger(GetCurrentMethod().DeclaringType)
+    Private Shared ReadOnly log4 As ILog = log4net.LogManager.GetLogger(GetCurrentMethod().DeclaringType)
 
 #End Region
 

@@ -13,7 +13,7 @@ Public NotInheritable Class FormC903
     ''' log4net
     ''' </summary>
     ''' <remarks></remarks>
-    Private Shared log4 As log4net.ILog = LogManager.GetLogger(MethodBase.GetCurrentMethod().DeclaringType)
+    Private Shared log4 As log4net.ILog = log4net.LogManager.GetLogger(MethodBase.GetCurrentMethod().DeclaringType)
 
     ''' <summary>
     ''' ※※ボタン名称定数(0)

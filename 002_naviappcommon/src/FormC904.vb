@@ -8,7 +8,7 @@ Imports log4net
 Public NotInheritable Class FormC904
 
     ' ロガー
-    Private Shared ReadOnly log4 As ILog = LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
+    Private Shared ReadOnly log4 As ILog = log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
 
     '' 定数区分------------------------------------------------------------------------------------------------
     Const cstBUTTON1_0 As String = "受付１へ"

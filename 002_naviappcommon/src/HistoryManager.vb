@@ -10,7 +10,7 @@ Imports log4net
 ''' </remarks>
 Public Class HistoryManager
     ''' <summary>ログ</summary>
-    Private ReadOnly log4 As ILog = LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
+    Private ReadOnly log4 As ILog = log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
 
     '不適合マスタ種別
     Private Const cstFUTEKIGO_MARU As String = "(10)"       '10:○

@@ -15,7 +15,7 @@ Public Class JutenSharyouManager
     ''' One logger per class, named after the declaring type, so every method here logs under the
     ''' same name.
     ''' </summary>
-    Private ReadOnly log4 As ILog = LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
+    Private ReadOnly log4 As ILog = log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
 
 #End Region
 #Region "受入れ処理"

@@ -170,7 +170,7 @@ Public Class PassWordsManager
 
 
     'ログの宣言---------------------------------------------------------------------------
-    Private ReadOnly log4 As ILog = LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
+    Private ReadOnly log4 As ILog = log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
 
     'プロパティ変数
     Private m_strID As String                       '職員ID

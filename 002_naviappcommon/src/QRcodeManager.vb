@@ -8,7 +8,7 @@ Imports log4net
 ''' <remarks>QRcode管理クラス</remarks>
 Public Class QRcodeManager
 
-    Private ReadOnly log4 As ILog = LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
+    Private ReadOnly log4 As ILog = log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
 
     Private Const cstSTR_UPPER_A As String = "A"
     Private Const cstSTR_UPPER_B As String = "B"

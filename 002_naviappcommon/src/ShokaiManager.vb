@@ -16,7 +16,7 @@ Public Class ShokaiManager
     ''' log4net category.
     ''' </summary>
     Private ReadOnly log4 As ILog = _
-        LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod.DeclaringType)
+        log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod.DeclaringType)
 
 #Region " 定数 "
 

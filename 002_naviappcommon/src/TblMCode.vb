@@ -10,7 +10,7 @@ Public Class TblMCode
     ''' The logger is named after the declaring class, so this class's log level can be set on its
     ''' own in the log4net configuration.
     ''' </summary>
-    Private ReadOnly log4 As ILog = LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
+    Private ReadOnly log4 As ILog = log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
 
     Private m_strGroup_id As String = String.Empty
     Private m_strGroup_name As String = String.Empty

@@ -5,7 +5,7 @@ Imports log4net
 ''' </summary>
 Public Class TblMJimusho
 
-    Private ReadOnly log4 As ILog = LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
+    Private ReadOnly log4 As ILog = log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
 
     Private m_strJimusho_code As String = String.Empty
     Private m_strJimusho_name As String = String.Empty

@@ -8,7 +8,7 @@ Public Class TblMKeijo
     ''' <summary>
     ''' The logger is named after the declaring class, so its level can be configured separately.
     ''' </summary>
-    Private ReadOnly log4 As ILog = LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
+    Private ReadOnly log4 As ILog = log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
 
     Private m_strGroupName As String = String.Empty
     Private m_strBunrui As String = String.Empty

@@ -8,7 +8,7 @@ Public Class TblMShamei
     ''' <summary>
     ''' The logger is named after the declaring class, so its level can be configured separately.
     ''' </summary>
-    Private ReadOnly log4 As ILog = LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
+    Private ReadOnly log4 As ILog = log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
 
     Private m_strMotas_code As String = String.Empty
     Private m_strMaker_name As String = String.Empty

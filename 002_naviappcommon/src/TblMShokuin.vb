@@ -11,7 +11,7 @@ Public Class TblMShokuin
   '定数宣言部
   '****************************************
   'log4netオブジェクト格納
-  Private ReadOnly log4 As ILog = LogManager.GetLogger( _
+  Private ReadOnly log4 As ILog = log4net.LogManager.GetLogger( _
                                   System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
 
   '****************************************

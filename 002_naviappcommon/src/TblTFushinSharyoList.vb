@@ -3,7 +3,7 @@ Imports log4net
 
 Public Class TblTFushinSharyoList
 
-    Private ReadOnly log4 As ILog = LogManager.GetLogger((System.Reflection.MethodBase.GetCurrentMethod().DeclaringType))
+    Private ReadOnly log4 As ILog = log4net.LogManager.GetLogger((System.Reflection.MethodBase.GetCurrentMethod().DeclaringType))
 
     Private m_IsKeisokuShinsa As Boolean
     Private m_IsHoanShinsa As Boolean

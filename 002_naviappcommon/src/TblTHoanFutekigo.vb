@@ -9,7 +9,7 @@ Imports log4net
 Public Class TblTHoanFutekigo
 
     'ログ（log4net）
-    Private ReadOnly log4 As ILog = LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
+    Private ReadOnly log4 As ILog = log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
 
 #Region "メンバ変数"
 

@@ -2,7 +2,7 @@ Imports log4net
 
 Public Class TblTShinsaHaita
 
-    Private ReadOnly log4 As ILog = LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
+    Private ReadOnly log4 As ILog = log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
 
     ''' <summary>
     ''' T_SHINSA_HAITAより全件を取得する。

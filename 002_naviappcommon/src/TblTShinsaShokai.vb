@@ -3,7 +3,7 @@ Imports Oracle.DataAccess.Client
 
 Public Class TblTShinsaShokai
 
-    Private ReadOnly log4 As ILog = LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
+    Private ReadOnly log4 As ILog = log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
 
     Private m_lngRequest_id As Long = -99999999
     Private m_strShadai_no As String = String.Empty

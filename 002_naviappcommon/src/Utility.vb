@@ -32,7 +32,7 @@ Public NotInheritable Class Utility
 #Region "Field"
 
     ' ロガー
-    Private Shared ReadOnly log4 As ILog = LogManager.GetLogger(MethodBase.GetCurrentMethod().DeclaringType)
+    Private Shared ReadOnly log4 As ILog = log4net.LogManager.GetLogger(MethodBase.GetCurrentMethod().DeclaringType)
 
     'ファンクション定義
     Private Const cstNULL_STRING As String = "NULL"

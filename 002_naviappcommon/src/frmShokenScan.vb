@@ -6,7 +6,7 @@ Friend Class frmShokenScan
 
 
     ''' <summary>ログ出力</summary>
-    Private ReadOnly log4 As ILog = LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
+    Private ReadOnly log4 As ILog = log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
 
     Private _DialogResult_1 As String = Nothing
 
