@@ -222,7 +222,7 @@ Public Class ER120
     ''' 修正用のデータ（選択行）をパラメータ領域へ設定
     ''' </summary>
     Private Sub SetParameterSelectRow(rowIndex As Integer)
-        editMode = EditMode.Update
+        editMode = EnumItem.EditMode.Update
         drInitPreEntryRowData = _bindDataView.Item(rowIndex).Row
     End Sub
 
@@ -230,7 +230,7 @@ Public Class ER120
     ''' コピー用のデータ（選択行）をパラメータ領域へ設定
     ''' </summary>
     Private Sub SetParameterCopyRow(rowIndex As Integer)
-        editMode = EditMode.Copy
+        editMode = EnumItem.EditMode.Quotation
         Dim drInitPreEntryPrev As DataRow = _bindDataView.Item(rowIndex).Row
         ' The copy is a new detached row with the same values, so edits do not touch the source
         ' row.
@@ -241,7 +241,7 @@ Public Class ER120
     End Sub
 
     Private Sub SetParameterNewRow()
-        editMode = EditMode.Insert
+        editMode = EnumItem.EditMode.Create
         drInitPreEntryRowData = _baseDataTable.NewRow
     End Sub
 

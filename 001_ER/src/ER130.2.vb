@@ -18,7 +18,7 @@ Partial Public Class ER130
             Me.Cursor = Cursors.WaitCursor
 
             '新規登録モードの場合
-            If editMode = EditModes.modeAdd Then
+            If editMode = EnumItem.EditMode.Create Then
                 Me.Text = "ER130：新規検査等届出書入力（新規） " & Application.ProductVersion
                 lblDisplayTitle.Text = "新規検査等届出書入力（新規）"
 
@@ -35,11 +35,11 @@ Partial Public Class ER130
                 '種別の設定
                 lblShubetsu.Text = rdoShubetsu1.Text
                 '更新モードの場合
-            ElseIf editMode = EditModes.modeEdit Then
+            ElseIf editMode = EnumItem.EditMode.Update Then
                 Me.Text = "ER130：新規検査等届出書入力（変更） " & Application.ProductVersion
                 lblDisplayTitle.Text = "新規検査等届出書入力（変更）"
                 '引用の場合
-            ElseIf editMode = EditModes.modeCopy Then
+            ElseIf editMode = EnumItem.EditMode.Quotation Then
                 Me.Text = "ER130：新規検査等届出書入力（引用） " & Application.ProductVersion
                 lblDisplayTitle.Text = "新規検査等届出書入力（引用）"
             End If
@@ -389,7 +389,7 @@ Partial Public Class ER130
                 ' The work data is saved as soon as a file is chosen, before the PDF is made, so
                 ' it is stored even if report creation fails. The screen then stays in change
                 ' mode.
-                editMode = EditModes.modeEdit
+                editMode = EnumItem.EditMode.Update
 
                 'ER130：新規検査等届出書入力（変更）
                 Me.Text = "ER130：新規検査等届出書入力（変更） " & Application.ProductVersion

@@ -92,7 +92,7 @@ Partial Public Class ER130
     ''' HMI現在ページ
     ''' </summary>
     ''' <remarks></remarks>
-    Private intPage As Integer
+    Private intPage As Integer = 1
 
     ''' <summary>
     ''' 最小ページ
@@ -162,10 +162,9 @@ Partial Public Class ER130
 
     ''' <summary>
     ''' Hashtable is untyped, so every value read back must be cast to its real type. A missing key
-    ''' returns Nothing rather than throwing. The field itself stays Nothing until it is assigned,
-    ''' so any use before then throws NullReferenceException.
+    ''' returns Nothing rather than throwing.
     ''' </summary>
-    Private htbDropDownCmbDts As Hashtable
+    Private htbDropDownCmbDts As New Hashtable
 
 #End Region
 End Class

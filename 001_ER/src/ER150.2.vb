@@ -33,7 +33,7 @@ Partial Public Class ER150
             Me.Cursor = Cursors.WaitCursor
 
             '新規モードの時
-            If modCommon.editMode = Mode.NEW_MODE Then
+            If modCommon.editMode = EnumItem.EditMode.Create Then
                 Me.Text = "ER150：牽引車・被牽引車入力（新規） " + Application.ProductVersion
                 Me.lblDisplayTitle.Text = "牽引車・被牽引車入力（新規）"
 
@@ -44,12 +44,12 @@ Partial Public Class ER150
                 modCommon.drKeninReqRowData(5) = 1
 
                 '変更モードの時
-            ElseIf modCommon.editMode = Mode.EDIT_MODE Then
+            ElseIf modCommon.editMode = EnumItem.EditMode.Update Then
                 Me.Text = "ER150：牽引車・被牽引車入力（変更） " + Application.ProductVersion
 
                 Me.lblDisplayTitle.Text = "牽引車・被牽引車入力（変更）"
                 '引用モードの時
-            ElseIf modCommon.editMode = Mode.COPY_MODE Then
+            ElseIf modCommon.editMode = EnumItem.EditMode.Quotation Then
                 Me.Text = "ER150：牽引車・被牽引車入力（引用） " + Application.ProductVersion
                 Me.lblDisplayTitle.Text = "牽引車・被牽引車入力（引用）"
             End If
