@@ -1446,7 +1446,7 @@ Public Class ConfigFileManager
             End If
 
             'XMLファイル書込
-            m_xmlDoc.Save("VenusSetting.xml")
+            m_xmlDoc.Save(New System.Uri(m_xmlDoc.BaseURI).LocalPath)
 
         Catch ex As Exception
             log4.Fatal("エクセプション", ex)

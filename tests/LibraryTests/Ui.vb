@@ -1,0 +1,71 @@
+''' <summary>Drives the library's dialogs on Xvfb and runs jobs as the caller program does.</summary>
+Public Module Ui
+    ''' <summary>When the first visible form of type T is up (checked each time the UI goes idle), hands it to act once.</summary>
+    Public Sub OnDialog(Of T As Form)(act As Action(Of T))
+        Dim h As EventHandler = Nothing
+        h = Sub(s, e)
+                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                If f Is Nothing Then Return
+                RemoveHandler Application.Idle, h
+                act(f)
+            End Sub
+        AddHandler Application.Idle, h
+    End Sub
+
+    ''' <summary>Answers the next FormC901/C902/C903 with OK and returns a box that receives its message.</summary>
+    Public Function AnswerMessage(Of T As Form)() As String()
+        Dim box(0) As String
+        OnDialog(Of T)(Sub(f)
+                           box(0) = Find(f, "lblMessage").Text
+                           Click(f, "btnOK")
+                       End Sub)
+        Return box
+    End Function
+
+    Public Function Find(f As Control, name As String) As Control
+        Return f.Controls.Find(name, True)(0)
+    End Function
+
+    Public Sub Click(f As Control, name As String)
+        DirectCast(Find(f, name), Button).PerformClick()
+    End Sub
+
+    Public Function Msg(id As String, ParamArray rep As String()) As String
+        Return MessageFileManager.GetMessage(id, If(rep.Length = 0, Nothing, rep))
+    End Function
+
+    ''' <summary>Folder of the library DLL, where it reads VenusSetting.xml and message.xml.</summary>
+    Public ReadOnly Property LibDir As String
+        Get
+            Return Path.GetDirectoryName(New Uri(GetType(DBAccess).Assembly.CodeBase).LocalPath)
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Runs job in an AppDomain whose entry program is Caller.exe (beside the tests), as the caller program
+    ''' runs it; job leaves its result with AppDomain.CurrentDomain.SetData("out", …), which is returned.
+    ''' </summary>
+    Public Function AsCaller(job As CrossAppDomainDelegate) As Object
+        Dim d = AppDomain.CreateDomain("caller", Nothing, AppDomain.CurrentDomain.SetupInformation)
+        Try
+            d.ExecuteAssembly(Path.Combine(LibDir, "Caller.exe"))
+            d.DoCallBack(job)
+            Return d.GetData("out")
+        Finally
+            AppDomain.Unload(d)
+        End Try
+    End Function
+
+    ''' <summary>Replaces the library's VenusSetting.xml by edit(text) while body runs, then puts it back.</summary>
+    Public Sub WithSetting(edit As Func(Of String, String), body As Action)
+        Dim file = Path.Combine(LibDir, "VenusSetting.xml")
+        Dim original = IO.File.ReadAllText(file)
+        Try
+            Dim text = edit(original)
+            If text Is Nothing Then IO.File.Delete(file) Else IO.File.WriteAllText(file, text)
+            body()
+        Finally
+            IO.File.WriteAllText(file, original)
+        End Try
+    End Sub
+End Module
