@@ -7,7 +7,7 @@ HERE="$(cd "$(dirname "$0")" && pwd)"
 ROOT="$(cd "$HERE/.." && pwd)"
 export DOTNET_CLI_UI_LANGUAGE=en DOTNET_NOLOGO=1
 for p in "$HERE/src/ER.vbproj" "$ROOT/stubs/cmd/cmd.vbproj" "$ROOT/stubs/systeminfo/systeminfo.vbproj"; do
-  dotnet build "$p" -c Debug -nologo -v q -clp:ErrorsOnly >/dev/null
+  out=$(dotnet build "$p" -c Debug -nologo -v q -clp:ErrorsOnly) || { echo "$out"; exit 1; }
 done
 # ER110 runs "%ComSpec% /c systeminfo": the stand-ins take the place of cmd.exe and systeminfo.
 export ComSpec="$ROOT/stubs/cmd/bin/Debug/net48/cmd.exe"
