@@ -472,6 +472,7 @@ Partial Public Class ER130
         ' present. The same happens when either of them is empty.
         If (String.IsNullOrEmpty(lblWheelbaseCal.Text) Or String.IsNullOrEmpty(cmbOverHangJudg.Text)) Or cmbOverHangJudg.SelectedIndex = 1 Then
             lblLimit.Text = String.Empty
+            Exit Sub
         ElseIf cmbOverHangJudg.SelectedIndex = 2 Then
             ' Indexes 2 and 4 read a one-digit numerator at character 0 and a one-digit
             ' denominator at character 2. For a text starting "1/2" and a wheelbase of 4300, the
