@@ -1129,36 +1129,36 @@ Public Class ShokaiManager
 
             ' 車台番号－－－－－－－－－－－－－－－－－－－－－－－－－－－－－－－－－－－－－－
             ' 車台番号
-            Do Until (objEnc.GetByteCount(strShadaiNo) = 23)
+            Do Until (objEnc.GetByteCount(strShadaiNo) >= 23)
                 ' Each pass adds one byte. For example, "ABC123" is 6 bytes, so it gains 17 spaces
                 ' and reaches 23. A full-width character counts as 2 bytes.
                 strShadaiNo = strShadaiNo + " "
             Loop
             ' シリアル番号
-            Do Until (objEnc.GetByteCount(strSerialNo) = 23)
+            Do Until (objEnc.GetByteCount(strSerialNo) >= 23)
                 ' The serial number is padded on the right to the same 23-byte width as the
                 ' chassis number.
                 strSerialNo = strSerialNo + " "
             Loop
             ' 登録番号（士郷）
-            Do Until (objEnc.GetByteCount(strNoPlateShikyoku) = 8)
+            Do Until (objEnc.GetByteCount(strNoPlateShikyoku) >= 8)
                 ' The plate office name is padded on the right to 8 bytes, which is four
                 ' full-width characters.
                 strNoPlateShikyoku = strNoPlateShikyoku + " "
             Loop
             ' 登録番号（分類）
-            Do Until (objEnc.GetByteCount(strNoPlateBunrui) = 3)
+            Do Until (objEnc.GetByteCount(strNoPlateBunrui) >= 3)
                 ' The classification number is padded on the right to 3 bytes.
                 strNoPlateBunrui = strNoPlateBunrui + " "
             Loop
             ' 登録番号（かな）
-            Do Until (objEnc.GetByteCount(strNoPlateKana) = 2)
+            Do Until (objEnc.GetByteCount(strNoPlateKana) >= 2)
                 ' One full-width kana already fills the 2 bytes, so only an empty or half-width
                 ' value is padded.
                 strNoPlateKana = strNoPlateKana + " "
             Loop
             ' 登録番号（一連指定番号）
-            Do Until (objEnc.GetByteCount(strNoPlateBango) = 4)
+            Do Until (objEnc.GetByteCount(strNoPlateBango) >= 4)
                 ' The serial plate number is padded on the left, so it is right-aligned: "12"
                 ' becomes "  12".
                 strNoPlateBango = " " + strNoPlateBango
@@ -1309,6 +1309,11 @@ Public Class ShokaiManager
                 setBikoInfo(dsXml.Tables("bikoran"))
                 m_dsXmlData = dsXml.Copy()
             End If
+
+            ' ------ 外観情報：前回の読込分を消す ------
+            For intIdx = 0 To m_dtGaikanJyoho.Length - 1
+                m_dtGaikanJyoho(intIdx).Clear()
+            Next
 
             ' ------ 外観情報：最低地上高 ------
             dtSaiteichijoko = dsXml.Tables("check_saiteichijoko")

@@ -1449,7 +1449,7 @@ Public Class clsFromC800
                 ElseIf Not intOpType = 1 And rowWork.Item("DS_AVERAGE").ToString.Equals(String.Empty) = True Then
                     .Item(3, intCnt).Value = "－"
                 Else
-                    .Item(3, intCnt).Value = String.Format("{0,4:#0} %", rowWork.Item("DS_AVERAGE").ToString)
+                    .Item(3, intCnt).Value = String.Format("{0,4:#0} %", CSng(rowWork.Item("DS_AVERAGE").ToString))
                 End If
                 intCnt = intCnt + 1
 
@@ -1458,11 +1458,11 @@ Public Class clsFromC800
                 If intOpType = 1 And rowWork.Item("OP_VALUE1").ToString.Equals(String.Empty) = True Then
                     .Item(3, intCnt).Value = "－"
                 ElseIf intOpType = 1 And Not rowWork.Item("OP_VALUE1").ToString.Equals(String.Empty) = True Then
-                    .Item(3, intCnt).Value = String.Format("{0,4:#0.00} m-1", rowWork.Item("OP_VALUE1").ToString)
+                    .Item(3, intCnt).Value = String.Format("{0,4:#0.00} m-1", CSng(rowWork.Item("OP_VALUE1").ToString))
                 ElseIf Not intOpType = 1 And rowWork.Item("DS_VALUE1").ToString.Equals(String.Empty) = True Then
                     .Item(3, intCnt).Value = "－"
                 Else
-                    .Item(3, intCnt).Value = String.Format("{0,4:#0} %", rowWork.Item("DS_VALUE1").ToString)
+                    .Item(3, intCnt).Value = String.Format("{0,4:#0} %", CSng(rowWork.Item("DS_VALUE1").ToString))
                 End If
                 intCnt = intCnt + 1
 
@@ -1471,11 +1471,11 @@ Public Class clsFromC800
                 If intOpType = 1 And rowWork.Item("OP_VALUE2").ToString.Equals(String.Empty) = True Then
                     .Item(3, intCnt).Value = "－"
                 ElseIf intOpType = 1 And Not rowWork.Item("OP_VALUE2").ToString.Equals(String.Empty) = True Then
-                    .Item(3, intCnt).Value = String.Format("{0,4:#0.00} m-1", rowWork.Item("OP_VALUE2").ToString)
+                    .Item(3, intCnt).Value = String.Format("{0,4:#0.00} m-1", CSng(rowWork.Item("OP_VALUE2").ToString))
                 ElseIf Not intOpType = 1 And rowWork.Item("DS_VALUE2").ToString.Equals(String.Empty) = True Then
                     .Item(3, intCnt).Value = "－"
                 Else
-                    .Item(3, intCnt).Value = String.Format("{0,4:#0} %", rowWork.Item("DS_VALUE2").ToString)
+                    .Item(3, intCnt).Value = String.Format("{0,4:#0} %", CSng(rowWork.Item("DS_VALUE2").ToString))
                 End If
                 intCnt = intCnt + 1
 
@@ -1484,11 +1484,11 @@ Public Class clsFromC800
                 If intOpType = 1 And rowWork.Item("OP_VALUE3").ToString.Equals(String.Empty) = True Then
                     .Item(3, intCnt).Value = "－"
                 ElseIf intOpType = 1 And Not rowWork.Item("OP_VALUE3").ToString.Equals(String.Empty) = True Then
-                    .Item(3, intCnt).Value = String.Format("{0,4:#0.00} m-1", rowWork.Item("OP_VALUE3").ToString)
+                    .Item(3, intCnt).Value = String.Format("{0,4:#0.00} m-1", CSng(rowWork.Item("OP_VALUE3").ToString))
                 ElseIf Not intOpType = 1 And rowWork.Item("DS_VALUE3").ToString.Equals(String.Empty) = True Then
                     .Item(3, intCnt).Value = "－"
                 Else
-                    .Item(3, intCnt).Value = String.Format("{0,4:#0} %", rowWork.Item("DS_VALUE3").ToString)
+                    .Item(3, intCnt).Value = String.Format("{0,4:#0} %", CSng(rowWork.Item("DS_VALUE3").ToString))
                 End If
 
 
