@@ -388,7 +388,6 @@ Partial Class FormC800
         '
         Me.lstMoshiuke.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lstMoshiuke.HorizontalScrollbar = True
-        Me.lstMoshiuke.ItemHeight = 16
         Me.lstMoshiuke.Location = New System.Drawing.Point(664, 380)
         Me.lstMoshiuke.Name = "lstMoshiuke"
         Me.lstMoshiuke.Size = New System.Drawing.Size(348, 292)

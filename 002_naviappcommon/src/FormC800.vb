@@ -128,6 +128,8 @@ Public Class FormC800
                 ' 判定は名称と背景色で表示する
                 objRow.Cells(3).Value = objHenshu.checkJudgeMarker(dtHoan.Rows(intIdx).Item("HANTEI").ToString)
                 objRow.Cells(3).Style.BackColor = Color.FromArgb(objHenshu.getHanteicolor(dtHoan.Rows(intIdx).Item("HANTEI").ToString))
+                objRow.Cells(3).Style.SelectionBackColor = objRow.Cells(3).Style.BackColor
+                objRow.Cells(3).Style.SelectionForeColor = Color.Black
                 ' 各審査の結果マーク（訂正は「訂」付き）
                 For intCol = 0 To m_strShinsaColumn.Length - 1
                     If dtHoan.Columns.Contains("RESULT_" & m_strShinsaColumn(intCol)) Then
@@ -137,7 +139,7 @@ Public Class FormC800
             Next
 
             If dgvKaisu.Rows.Count > 0 Then
-                dgvKaisu.Rows(dgvKaisu.Rows.Count - 1).Selected = True
+                dgvKaisu.CurrentCell = dgvKaisu.Rows(dgvKaisu.Rows.Count - 1).Cells(0)
                 showKaisu(dgvKaisu.Rows.Count - 1)
             End If
 
