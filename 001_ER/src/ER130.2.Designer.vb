@@ -322,7 +322,7 @@ Partial Class ER130
         Me.cmbShoonki.Name = "cmbShoonki"
         Me.cmbShoonki.Size = New System.Drawing.Size(81, 24)
         Me.cmbShoonki.TabIndex = 124
-        Me.cmbShoonki.Tag = "49"
+        Me.cmbShoonki.Tag = "121"
         '
         'cmbOverHangJudg
         '
@@ -1245,7 +1245,7 @@ Partial Class ER130
         Me.txtCapacityChild.Name = "txtCapacityChild"
         Me.txtCapacityChild.Size = New System.Drawing.Size(40, 23)
         Me.txtCapacityChild.TabIndex = 211
-        Me.txtCapacityChild.Tag = "64"
+        Me.txtCapacityChild.Tag = "129"
         Me.txtCapacityChild.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'txtCapacity

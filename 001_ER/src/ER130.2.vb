@@ -293,7 +293,7 @@ Partial Public Class ER130
 
                     ' 拡張子がCSVでない場合
                 Else
-                    MessageManager.DispMessage("E602D", MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, csvErrLogPath)
+                    MessageManager.DispMessage("E602D", MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, ofd.FileName)
                     Exit Sub
 
                 End If

@@ -1,4 +1,4 @@
-Imports GrapeCity.ActiveReports.Document
+﻿Imports GrapeCity.ActiveReports.Document
 
 Partial Public Class ER130
     Inherits BaseForm
@@ -471,6 +471,7 @@ Partial Public Class ER130
             lblShadaiNoCd.Text = wkRow(16).ToString
 
             '型式
+            cmbKatashikiCd.SelectedValue = wkRow(17).ToString
             txtKatashiki.Text = wkRow(18).ToString
             '種別
             cmbShubetsu.SelectedValue = wkRow(19).ToString
@@ -784,14 +785,14 @@ Partial Public Class ER130
             cmbTani.ValueMember = ds110.CdColumn.ColumnName
             '車台No
             Dim ds111 As InitPreEntryMasterDs.InitPreEntryMasterDataTable = InitPreEntryMaster.GetMasterTable(InitPreEntryMasterKbn.ShokkenDakoku)
-            cmbShadaiNoCd.DataSource = ds111
             cmbShadaiNoCd.DisplayMember = ds111.Value1Column.ColumnName
             cmbShadaiNoCd.ValueMember = ds111.CdColumn.ColumnName
+            cmbShadaiNoCd.DataSource = ds111
             '原動機型式
             Dim ds112 As InitPreEntryMasterDs.InitPreEntryMasterDataTable = InitPreEntryMaster.GetMasterTable(InitPreEntryMasterKbn.ShokkenDakoku)
-            cmbGendokiKatashikiCd.DataSource = ds112
             cmbGendokiKatashikiCd.DisplayMember = ds112.Value1Column.ColumnName
             cmbGendokiKatashikiCd.ValueMember = ds112.CdColumn.ColumnName
+            cmbGendokiKatashikiCd.DataSource = ds112
             '種別
             Dim ds113 As InitPreEntryMasterDs.InitPreEntryMasterDataTable = InitPreEntryMaster.GetMasterTable(InitPreEntryMasterKbn.Shubetsu)
             cmbShubetsu.DataSource = ds113

@@ -29,7 +29,7 @@ Partial Public Class ER130
             Dim strToday As String = Date.Now.ToString(dateFormat)
             ' New entries go to a file named by today's date in dateFormat, so every new save on
             ' the same day names the same file.
-            savePath = My.Settings.DataFolder & "\ER_" & strToday & ".dat"
+            savePath = Path.Combine(My.Settings.DataFolder, "ER_" & strToday & ".dat")
         End If
         ' On failure the session list is left untouched and the IOException carries the target
         ' path.
@@ -103,6 +103,7 @@ Partial Public Class ER130
         wkRow(15) = txtShadaiNo.Text
         wkRow(16) = lblShadaiNoCd.Text
 
+        wkRow(17) = cmbKatashikiCd.SelectedValue
         ' 細目型式
         wkRow(18) = txtKatashiki.Text
         wkRow(19) = cmbShubetsu.SelectedValue
