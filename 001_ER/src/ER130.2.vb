@@ -120,7 +120,7 @@ Partial Public Class ER130
     Private Sub EN130_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
             'キャンセルボタンを押して遷移してきた場合
-            If (DialogResult = Windows.Forms.DialogResult.Cancel) Then
+            If DialogResult = Windows.Forms.DialogResult.Cancel OrElse DialogResult = Windows.Forms.DialogResult.None Then
                 '登録内容と現在の内容に変更がないか判断
                 Dim EntryChangeFlg As Boolean = False
 

@@ -8,10 +8,13 @@ Public Class ER130Tests
     Private ReadOnly dataFolder As String = Path.GetFullPath("../data")
     Private ReadOnly er120 As ER120
 
+    ''' <summary>起動前からある2件（管理番号順と更新日時順で並びが逆）</summary>
+    Private ReadOnly seeds As String() = {WriteEntry("ER_20261201090000.dat", "A-001", "20261201090000", "トヨタ"),
+                                          WriteEntry("ER_20261210090000.dat", "A-002", "20261210090000", "日産")}
+
     Public Sub New()
-        If Directory.Exists(dataFolder) Then Directory.Delete(dataFolder, True)
         StartEr(dataFolder)
-        er120 = New ER120()
+        er120 = MainForm()
         er120.Show()
     End Sub
 
@@ -19,6 +22,26 @@ Public Class ER130Tests
         StopEr()
         Directory.Delete(dataFolder, True)
     End Sub
+
+    Private Function WriteEntry(name As String, kanriNo As String, lastUpdate As String, shamei As String) As String
+        Directory.CreateDirectory(dataFolder)
+        Dim items(131) As String
+        items(0) = kanriNo : items(1) = lastUpdate : items(2) = "東111東" : items(3) = shamei : items(4) = "XYZ-1"
+        items(5) = "1" : items(6) = "1" : items(7) = "1" : items(8) = kanriNo : items(9) = "元の氏名" : items(12) = "001" : items(13) = shamei
+        items(14) = "02" : items(15) = "111" : items(16) = "東" : items(18) = "XYZ-1" : items(131) = kanriNo
+        Dim file As String = Path.Combine(dataFolder, name)
+        IO.File.WriteAllText(file, String.Join(vbTab, items), Encoding.GetEncoding(932))
+        Return file
+    End Function
+
+    ''' <summary>起動後に書かれたデータファイル</summary>
+    Private Function NewFile() As String
+        Return Directory.GetFiles(dataFolder).Except(seeds).Single()
+    End Function
+
+    Private Function Listed() As String()
+        Return Grid().Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(3).Value)).ToArray()
+    End Function
 
     Private Function Grid() As DataGridView
         Return CType(Ctl(er120, "dgvReport"), DataGridView)
@@ -50,13 +73,13 @@ Public Class ER130Tests
 
         Assert.Equal({"括弧書き無し", "トヨタ", "True", "2／4True", "2.700"}, state)
         Assert.Equal({Msg("Q103D")}, Shown)
-        Dim file As String = Directory.GetFiles(dataFolder).Single()
+        Dim file As String = NewFile()
         Assert.Matches("ER_\d{14}\.dat$", file)
         Dim items As String() = ReadEntry(file)
         Assert.Equal(132, items.Length)
         Assert.Equal({"T-100", "12345", "トヨタ", "ABC-1", "1", "1", "1"}, {items(0), items(2), items(3), items(4), items(5), items(6), items(7)})
         Assert.Equal({"001", "トヨタ", "999", "特注車", "4.500", "2.700"}, {items(12), items(13), items(21), items(22), items(30), items(41)})
-        Assert.Equal("T-100", Grid().Rows(0).Cells(3).Value)
+        Assert.Equal({"A-001", "A-002", "T-100"}, Listed())
     End Sub
 
     ''' <summary>取込ファイル（1 行 1 項目、行末カンマ、Shift_JIS）：値のない行は空</summary>
@@ -89,8 +112,137 @@ Public Class ER130Tests
 
         Assert.Equal({"鈴木商会/日産/東"}, state)
         Assert.Equal({Msg("Q103D")}, Shown)
-        Dim items As String() = ReadEntry(Directory.GetFiles(dataFolder).Single())
+        Dim items As String() = ReadEntry(NewFile())
         Assert.Equal({"東98765東", "日産", "02", "01", "001", "箱型", "4.690", "2.600"}, {items(2), items(3), items(17), items(20), items(21), items(22), items(30), items(41)})
+    End Sub
+
+    ''' <summary>PDF の文字（pdftotext）と、ページ画像（pdftoppm）から読んだ QR コードの文字列</summary>
+    Private Function ReadPdf(pdf As String) As String()
+        Dim text As String = Run("pdftotext", "-layout """ & pdf & """ -")
+        Dim prefix As String = Path.Combine(Path.GetTempPath(), "er-qr-" & Now.Ticks)
+        Run("pdftoppm", "-r 200 -png """ & pdf & """ """ & prefix & """")
+        Dim qr As New List(Of String)
+        For Each png As String In Directory.GetFiles(Path.GetTempPath(), Path.GetFileName(prefix) & "*.png").OrderBy(Function(x) x)
+            Using bmp As New Drawing.Bitmap(png)
+                Dim reader As New ZXing.BarcodeReader() With {.AutoRotate = False}
+                reader.Options.PossibleFormats = {ZXing.BarcodeFormat.QR_CODE} : reader.Options.TryHarder = True
+                Dim found = reader.DecodeMultiple(bmp)
+                If found IsNot Nothing Then qr.AddRange(found.Select(Function(r) r.Text))
+            End Using
+            IO.File.Delete(png)
+        Next
+        Return {text, String.Join("|", qr)}
+    End Function
+
+    Private Function Run(exe As String, args As String) As String
+        Using p As Process = Process.Start(New ProcessStartInfo(exe, args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim out As String = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return out
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub OutputWritesTheEntryAndItsPdfWithFreeTextSheetAndQrCodes()
+        Dim pdf As String = Path.GetFullPath(Path.Combine(dataFolder, "..", "output", "er310-test.pdf"))
+        Directory.CreateDirectory(Path.GetDirectoryName(pdf))
+        If IO.File.Exists(pdf) Then IO.File.Delete(pdf)
+        Dim title As String = Nothing
+        WhenShown(Of ER130)(Sub(f)
+                                Input(f, "txtKanriNo", "P-200")
+                                Input(f, "txtShameiCd", "3")
+                                Input(f, "cmbShadaiNoCd", "神")
+                                Input(f, "txtShadaiNo", "4321")
+                                Input(f, "txtKatashiki", "QR-9")
+                                Ctl(f, "txtJiyuNyuryoku").Text = "特記事項あり"
+                                FileToChoose = pdf
+                                Press(f, "btnOutput")
+                                title = f.Text
+                                Press(f, "btnBack")
+                            End Sub)
+        Press(er120, "btnInsert")
+
+        Assert.StartsWith("ER130：新規検査等届出書入力（変更）", title)
+        Assert.Equal(Msg("I105D", "新規検査等届出書"), Shown(0))
+        Dim items As String() = ReadEntry(NewFile())
+        Assert.Equal({"P-200", "神4321神", "ホンダ", "特記事項あり"}, {items(0), items(2), items(3), items(130)})
+        Dim read As String() = ReadPdf(pdf)
+        Assert.Matches("管理番号 +P-200", read(0))
+        Assert.Matches("型式 +QR-9", read(0))
+        Assert.Contains("特記事項あり", read(0))
+        Assert.Contains("#JC002,003,,QR-9,,[03]4321,", read(1))
+    End Sub
+
+    <Fact>
+    Public Sub ChangeOverwritesTheRowsFileAndQuoteWritesANewOne()
+        Dim state As New List(Of String)
+        WhenShown(Of ER130)(Sub(f)
+                                state.Add(f.Text.Split(" "c)(0) & "/" & Ctl(f, "txtKanriNo").Text & "/" & Ctl(f, "txtName").Text & "/" & Ctl(f, "lblShadaiNoCd").Text)
+                                Input(f, "txtName", "変更後")
+                                Press(f, "btnRegistration")
+                            End Sub)
+        PressCell(Grid(), 8, 1)
+        WhenShown(Of ER130)(Sub(f)
+                                state.Add(f.Text.Split(" "c)(0) & "/" & Ctl(f, "txtKanriNo").Text & "/" & Ctl(f, "txtName").Text)
+                                Input(f, "txtKanriNo", "A-003")
+                                Press(f, "btnRegistration")
+                            End Sub)
+        PressCell(Grid(), 9, 1)
+
+        Assert.Equal({"ER130：新規検査等届出書入力（変更）/A-002/元の氏名/東", "ER130：新規検査等届出書入力（引用）/A-002/変更後"}, state)
+        Assert.Equal({Msg("Q103D"), Msg("Q103D")}, Shown)
+        Dim changed As String() = ReadEntry(seeds(1))
+        Assert.Equal({"A-002", "変更後", "東111東"}, {changed(0), changed(9), changed(2)})
+        Dim quoted As String() = ReadEntry(NewFile())
+        Assert.Equal({"A-003", "変更後", "日産"}, {quoted(0), quoted(9), quoted(3)})
+        Assert.Equal({"A-001", "A-002", "A-003"}, Listed())
+    End Sub
+
+    <Fact>
+    Public Sub ListDeletesCheckedEntriesSortsAndAsksBeforeClosing()
+        Press(er120, "btnDelete")
+        Grid().Rows(0).Cells(1).Value = True
+        Answers.Enqueue(DialogResult.No)
+        Press(er120, "btnDelete")
+        Assert.True(IO.File.Exists(seeds(0)))
+        Press(er120, "btnDelete")
+        Assert.False(IO.File.Exists(seeds(0)))
+        Assert.Equal({"A-002"}, Listed())
+        Assert.Equal({Msg("W101D"), Msg("Q102D"), Msg("Q102D")}, Shown)
+        WriteEntry("ER_20261205090000.dat", "A-000", "20261205090000", "マツダ")
+        StartEr(dataFolder)
+        Dim list As New ER120()
+        list.Show()
+        Assert.Equal({"A-000", "A-002"}, list.Controls.Find("dgvReport", True).Cast(Of DataGridView).Single().Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(3).Value)))
+        CType(Ctl(list, "rdoSortLastUpdateYmd"), RadioButton).Checked = True
+        Assert.Equal({"A-002", "A-000"}, list.Controls.Find("dgvReport", True).Cast(Of DataGridView).Single().Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(3).Value)))
+        Answers.Enqueue(DialogResult.No)
+        Press(list, "btnExit")
+        Assert.True(list.Visible)
+        Press(list, "btnExit")
+        Assert.True(list.IsDisposed)
+        Assert.Equal({Msg("Q101D"), Msg("Q101D")}, Shown)
+    End Sub
+
+    <Fact>
+    Public Sub BackWithChangesAsksQ104DAndWritesNothing()
+        WhenShown(Of ER130)(Sub(f) Press(f, "btnBack"))
+        Press(er120, "btnInsert")
+        Assert.Empty(Shown)
+        Dim stayed As Boolean
+        WhenShown(Of ER130)(Sub(f)
+                                Input(f, "txtName", "途中")
+                                Answers.Enqueue(DialogResult.No)
+                                Press(f, "btnBack")
+                                stayed = f.Visible
+                                Press(f, "btnBack")
+                            End Sub)
+        Press(er120, "btnInsert")
+
+        Assert.True(stayed)
+        Assert.Equal({Msg("Q104D"), Msg("Q104D")}, Shown)
+        Assert.Equal(2, Directory.GetFiles(dataFolder).Length)
+        Assert.Equal({"A-001", "A-002"}, Listed())
     End Sub
 
 End Class

@@ -22,8 +22,15 @@ Public Module ErUi
             Assert.Equal(DialogResult.OK, er110.ShowDialog())
         End Using
         Shown.Clear() : Answers.Clear()
+        RemoveHandler Application.Idle, AddressOf Idle
         AddHandler Application.Idle, AddressOf Idle
     End Sub
+
+    ''' <summary>プログラムの主画面：ER120 の既定インスタンス（My.Forms.ER120。ER130 は閉じるときこれを表示する）</summary>
+    Public Function MainForm() As ER120
+        Dim forms As Object = GetType(ER120).Assembly.GetType("ER.My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
+        Return CType(forms.GetType().GetProperty("ER120").GetValue(forms), ER120)
+    End Function
 
     ''' <summary>開いている画面を閉じ、応答をやめる。</summary>
     Public Sub StopEr()
@@ -78,8 +85,13 @@ Public Module ErUi
         CType(Ctl(f, name), Button).PerformClick()
     End Sub
 
+    ''' <summary>一覧の行 row・列 col のボタンを押す</summary>
+    Public Sub PressCell(grid As DataGridView, col As Integer, row As Integer)
+        Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(col, row))
+    End Sub
+
     Private Sub Raise(c As Control, handler As String, e As EventArgs)
-        GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
+        c.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
     End Sub
 
     ''' <summary>欄に入力して離れる（Leave → Validating → Validated）。Validating が取り消せば True。</summary>
