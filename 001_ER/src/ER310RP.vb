@@ -19,8 +19,8 @@ Public Class ER310RP
         ' 諸元確認者（管理番号・氏名・所在地・電話番号）は1行に1項目
         Dim y As Single = 45
         For i As Integer = EnumItem.dtRowItem.KanriNo To EnumItem.dtRowItem.Tel
-            AddText(Me, MsgText(i), Margin, y, 170)
-            AddText(Me, drRow(i).ToString(), Margin + 170, y, PageWidth - 2 * Margin - 170)
+            AddText(Me, MsgText(i), Margin, y, NameWidth)
+            AddText(Me, drRow(i).ToString(), Margin + NameWidth, y, PageWidth - 2 * Margin - NameWidth)
             y += RowHeight
         Next
 

@@ -16,8 +16,8 @@ Public Class ER340RP
 
         Dim y As Single = 45
         For Each i As Integer In {EnumItem.dtRowItem2.KeninTypeCd, EnumItem.dtRowItem2.ShadaiNo, EnumItem.dtRowItem2.KanriNo}
-            AddText(Me, MsgText2(i), Margin, y, 170)
-            AddText(Me, drRow(i).ToString(), Margin + 170, y, 300)
+            AddText(Me, MsgText2(i), Margin, y, NameWidth)
+            AddText(Me, drRow(i).ToString(), Margin + NameWidth, y, 300)
             y += RowHeight
         Next
 
@@ -26,8 +26,8 @@ Public Class ER340RP
         AddVehicles(drRow, 8, qr.CreateQrcodeDataKeinin(drRow, False), clsConst.QR_IMAGE_POSITION_TOP_K2)
 
         y = clsConst.QR_IMAGE_POSITION_TOP_K2 + 250
-        AddText(Me, MsgText2(EnumItem.dtRowItem2.Moushiokuri), Margin, y, 170)
-        AddText(Me, drRow(EnumItem.dtRowItem2.Moushiokuri).ToString(), Margin + 170, y, PageWidth - 2 * Margin - 170)
+        AddText(Me, MsgText2(EnumItem.dtRowItem2.Moushiokuri), Margin, y, NameWidth)
+        AddText(Me, drRow(EnumItem.dtRowItem2.Moushiokuri).ToString(), Margin + NameWidth, y, PageWidth - 2 * Margin - NameWidth)
     End Sub
 
     ''' <summary>

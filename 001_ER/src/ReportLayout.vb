@@ -9,8 +9,8 @@ Friend Module ReportLayout
 
     Friend Const Margin As Integer = 10
     Friend Const RowHeight As Integer = 14
-    ''' <summary>項目名の幅（2列表示の1列の中）</summary>
-    Private Const NameWidth As Integer = 170
+    ''' <summary>項目名の幅</summary>
+    Friend Const NameWidth As Integer = 170
     ''' <summary>2ページ目以降の項目の開始位置（ページ上端から）</summary>
     Private Const NextPageTop As Integer = 40
 
