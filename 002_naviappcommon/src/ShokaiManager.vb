@@ -1247,7 +1247,7 @@ Public Class ShokaiManager
                 ' index of a row still to be checked. The same index is deleted from all seven
                 ' *_shinsa tables, so row N of each table must describe the same review. A row
                 ' with no HANTEI is dropped from every table together.
-                Do
+                Do While intIdx >= 0
                     If Utility.IsNull(dsXml.Tables("hoan_shinsa").Rows(intIdx).Item("HANTEI").ToString) Then
                         dsXml.Tables("hoan_shinsa").Rows(intIdx).Delete()
                         dsXml.Tables("wa_shinsa").Rows(intIdx).Delete()
@@ -1258,7 +1258,7 @@ Public Class ShokaiManager
                         dsXml.Tables("xt_shinsa").Rows(intIdx).Delete()
                     End If
                     intIdx = intIdx - 1
-                Loop While intIdx >= 0
+                Loop
                 ' The count is taken after the removals. When every row lacked a judgement, the
                 ' read ends with message C500-E011 and returns False, and no member data is
                 ' changed.
@@ -1277,12 +1277,12 @@ Public Class ShokaiManager
                 intIdx = dsXml.Tables(cstXML_TABLE_NAME_RIREKI).Rows.Count - 1
                 ' Same backward walk as the review branch, but only the rireki table is pruned.
                 ' The offset and remark tables keep their rows and are matched later by shogenid.
-                Do
+                Do While intIdx >= 0
                     If Utility.IsNull(dsXml.Tables(cstXML_TABLE_NAME_RIREKI).Rows(intIdx).Item("HANTEI").ToString) Then
                         dsXml.Tables(cstXML_TABLE_NAME_RIREKI).Rows(intIdx).Delete()
                     End If
                     intIdx = intIdx - 1
-                Loop While intIdx >= 0
+                Loop
                 ' When no judged history row remains, the read ends with message C500-E012 and
                 ' returns False, before any member field has been touched.
                 intCount = dsXml.Tables(cstXML_TABLE_NAME_RIREKI).Rows.Count

@@ -105,37 +105,39 @@ Public Class ShokaiManagerTests
     <Fact>
     Public Sub ReadXmlFileWithoutJudgedRowsShowsE011OrE012()
         InsertVehicle(99105, "", "TST-99105", "S99105", hantei:=False)
-        ' A request as FormC400 inserts it, answered by the responder.
-        Exec("INSERT INTO T_SHINSA_SHOKAI (REQUEST_ID, SERIAL_NO, SHOKAI_BUNRUI, SHOKAI_DATE) VALUES (SEQ_T_SHINSA_SHOKAI.NEXTVAL, 'S99105', 2, SYSDATE)")
-        Dim file = ""
-        For i = 1 To 60
-            Dim row = Query("SELECT SHOKAI_RESULT, SHOKAI_FILE FROM T_SHINSA_SHOKAI WHERE SERIAL_NO = 'S99105'").Rows(0)
-            file = row("SHOKAI_FILE").ToString
-            If row("SHOKAI_RESULT").ToString <> "" Then Exit For
-            Threading.Thread.Sleep(500)
+        ' A vehicle without any review round or measurement history.
+        Exec("DELETE FROM T_SHAKEN WHERE JIMUSHO_CODE = '" & Office & "' AND SHAKEN_ID = 99106",
+             "DELETE FROM T_SHINSA_SHOKAI WHERE SERIAL_NO = 'S99106'",
+             "INSERT INTO T_SHAKEN (JIMUSHO_CODE, SHAKEN_ID, SERIAL_NO, IS_CREATE_HISTORY) VALUES ('" & Office & "', 99106, 'S99106', 1)")
+        For Each serial In {"S99105", "S99106"}
+            Dim m = Manager(99105)
+            m.XmlFile = Path.Combine(ResultData(), "shinsa", Ask(serial))
+            m.ShokaiShinsaBunrui = 1
+            Assert.Equal(0, Run(Function() If(m.ReadXmlFile("H900"), 1, 0)))
+            Assert.Equal({Msg("C500-E011")}, Messages.ToArray())
+            m.ShokaiShinsaBunrui = 0
+            Assert.Equal(0, Run(Function() If(m.ReadXmlFile("H900"), 1, 0)))
+            Assert.Equal({Msg("C500-E012")}, Messages.ToArray())
         Next
-        Dim m = Manager(99105)
-        m.XmlFile = Path.Combine(ResultData(), "shinsa", file)
-        m.ShokaiShinsaBunrui = 1
-        Assert.Equal(0, Run(Function() If(m.ReadXmlFile("H900"), 1, 0)))
-        Assert.Equal({Msg("C500-E011")}, Messages.ToArray())
-        m.ShokaiShinsaBunrui = 0
-        Assert.Equal(0, Run(Function() If(m.ReadXmlFile("H900"), 1, 0)))
-        Assert.Equal({Msg("C500-E012")}, Messages.ToArray())
     End Sub
 
     <Fact>
     Public Sub ResponderAnswersNoDataForAnUnknownVehicle()
-        Exec("DELETE FROM T_SHINSA_SHOKAI WHERE SERIAL_NO = 'S99999'",
-             "INSERT INTO T_SHINSA_SHOKAI (REQUEST_ID, SERIAL_NO, SHOKAI_BUNRUI, SHOKAI_DATE) VALUES (SEQ_T_SHINSA_SHOKAI.NEXTVAL, 'S99999', 2, SYSDATE)")
-        Dim result = ""
+        Exec("DELETE FROM T_SHINSA_SHOKAI WHERE SERIAL_NO = 'S99999'")
+        Assert.Equal("", Ask("S99999"))
+        Assert.Equal("2", Query("SELECT SHOKAI_RESULT FROM T_SHINSA_SHOKAI WHERE SERIAL_NO = 'S99999'").Rows(0)(0).ToString)
+    End Sub
+
+    ''' <summary>Inserts a request as FormC400 does and returns the responder's result file once it has answered.</summary>
+    Private Function Ask(serial As String) As String
+        Exec("INSERT INTO T_SHINSA_SHOKAI (REQUEST_ID, SERIAL_NO, SHOKAI_BUNRUI, SHOKAI_DATE) VALUES (SEQ_T_SHINSA_SHOKAI.NEXTVAL, '" & serial & "', 2, SYSDATE)")
         For i = 1 To 60
-            result = Query("SELECT SHOKAI_RESULT FROM T_SHINSA_SHOKAI WHERE SERIAL_NO = 'S99999'").Rows(0)(0).ToString
-            If result <> "" Then Exit For
+            Dim row = Query("SELECT SHOKAI_RESULT, SHOKAI_FILE FROM T_SHINSA_SHOKAI WHERE SERIAL_NO = '" & serial & "'").Rows(0)
+            If row("SHOKAI_RESULT").ToString <> "" Then Return row("SHOKAI_FILE").ToString
             Threading.Thread.Sleep(500)
         Next
-        Assert.Equal("2", result)
-    End Sub
+        Throw New TimeoutException("no answer for " & serial)
+    End Function
 End Class
 
 ''' <summary>The result grid helper FormC800 uses.</summary>
