@@ -140,8 +140,7 @@ Public Module modCommon
         Dim intDigits As Integer = If(decimals > 0, digits - decimals - 1, digits)
         Dim upper As Decimal = CDec(10 ^ intDigits) - CDec(10 ^ -decimals)
         Dim lower As Decimal = If(signed, -(CDec(10 ^ (intDigits - 1)) - CDec(10 ^ -decimals)), 0D)
-        upper -= upper Mod stepValue
-        lower -= lower Mod stepValue
+        If stepValue > 1 Then upper -= upper Mod stepValue : lower -= lower Mod stepValue
         For Each tag As Integer In tags
             ranges(tag) = If(isTo, upper, lower).ToString()
         Next

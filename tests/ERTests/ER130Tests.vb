@@ -245,4 +245,53 @@ Public Class ER130Tests
         Assert.Equal({"A-001", "A-002"}, Listed())
     End Sub
 
+    <Fact>
+    Public Sub FieldChecksShowTheirMessageKeepTheFieldAndTheWheelbaseSumStopsRegistration()
+        Dim kept As New List(Of String)
+        Dim check As Action(Of Form, String, String, String) = Sub(f, name, bad, good)
+                                                                  Input(f, name, bad)
+                                                                  kept.Add(If(f.ActiveControl Is Nothing, "", f.ActiveControl.Name))
+                                                                  Input(f, name, good)
+                                                              End Sub
+        Dim state As New List(Of String)
+        WhenShown(Of ER130)(Sub(f)
+                                check(f, "txtKanriNo", "A" & vbTab & "1", "A-1")
+                                check(f, "txtKatashiki", "ＡＢＣ", "ABC")
+                                Input(f, "txtShameiCd", "999")
+                                check(f, "txtShamei", "車,名", "車名")
+                                check(f, "txtSohaikiryo", "1.234", "1.23")
+                                Input(f, "cmbZenjikusu", "2")
+                                Input(f, "cmbKojikusu", "2")
+                                Press(f, "btnNext")
+                                check(f, "txtZencho", "100", "99.5")
+                                check(f, "txtZencho", "1.2345", "1.234")
+                                Input(f, "txtWheelbase_F1_2", "60")
+                                Input(f, "txtWheelbase", "39.5")
+                                Input(f, "txtWheelbase_R1_2", "0.5")
+                                state.Add(Ctl(f, "lblWheelbaseCal").Text)
+                                Press(f, "btnNext")
+                                check(f, "txtCarWeightF", "1234", "1230")
+                                Press(f, "btnNext")
+                                Input(f, "cmbTireSizeFF", "155/65r14")
+                                state.Add(Ctl(f, "cmbTireSizeFF").Text)
+                                Input(f, "cmbTireSizeFF", "155*65")
+                                Input(f, "cmbTireSizeFF", "")
+                                Press(f, "btnNext")
+                                state.Add(Input(f, "txtJiyuNyuryoku", String.Join(vbCrLf, Enumerable.Repeat("行", 46))).ToString())
+                                state.Add(Input(f, "txtJiyuNyuryoku", String.Join(vbCrLf, Enumerable.Repeat("行", 45))).ToString())
+                                Press(f, "btnRegistration")
+                                state.Add(Ctl(f, "lblPage").Text)
+                                Input(f, "txtWheelbase_F1_2", "59.999")
+                                Press(f, "btnBack")
+                            End Sub)
+        Press(er120, "btnInsert")
+
+        Assert.Equal({"txtKanriNo", "txtKatashiki", "txtShamei", "txtSohaikiryo", "txtZencho", "txtZencho", "txtCarWeightF"}, kept)
+        Assert.Equal({"100.000", "155/65R14", "True", "False", "2／4"}, state)
+        Assert.Equal({Msg("W112D", "管理番号"), Msg("W104D", "型式"), Msg("W103D", "車名"), Msg("W106D", "総排気量又は定格出力", "2"),
+                      Msg("W102D", "全長", "0", "99.999"), Msg("W106D", "全長", "3"), Msg("W107D", "車両重量：前", "10"),
+                      Msg("W105D", "タイヤサイズ：前-前"), Msg("W114D", "自由入力", "45行以内"), Msg("W110D", "ホイールベース（合計）", "99.999"), Msg("Q104D")}, Shown)
+        Assert.Equal(2, Directory.GetFiles(dataFolder).Length)
+    End Sub
+
 End Class
