@@ -294,4 +294,39 @@ Public Class ER130Tests
         Assert.Equal(2, Directory.GetFiles(dataFolder).Length)
     End Sub
 
+    <Fact>
+    Public Sub CsvImportWithErrorsWritesTheLogBesideItAndAFileThatIsNotCsvIsRefused()
+        Dim bad As New Dictionary(Of Integer, String)(goodImport)
+        bad(1) = "2" : bad(2) = "2" : bad(6) = "123" : bad(9) = "12A" : bad(22) = "100"
+        bad(32) = "60" : bad(33) = "39.5" : bad(34) = "1" : bad(35) = "0"
+        Dim csv As String = WriteImport("bad.csv", bad)
+        Dim txt As String = WriteImport("plain.txt", goodImport)
+        For Each old As String In Directory.GetFiles(Path.GetDirectoryName(csv), "bad_*.log")
+            IO.File.Delete(old)
+        Next
+        Dim name As String = Nothing
+        WhenShown(Of ER130)(Sub(f)
+                                FileToChoose = csv
+                                Press(f, "btnCsv")
+                                FileToChoose = txt
+                                Press(f, "btnCsv")
+                                name = Ctl(f, "txtName").Text
+                                Press(f, "btnBack")
+                            End Sub)
+        Press(er120, "btnInsert")
+
+        Assert.Equal("", name)
+        Dim log As String = Directory.GetFiles(Path.GetDirectoryName(csv), "bad_*.log").Single()
+        Assert.Matches("bad_\d{14}\.log$", log)
+        Assert.Equal({Msg("E601D", log), Msg("E602D", txt)}, Shown)
+        Dim text As String = IO.File.ReadAllText(log, Encoding.GetEncoding(932))
+        Assert.StartsWith(Msg("W602L"), text)
+        For Each part As String In {clsCommon.ErrStrConcat("7", "車名コード", Msg("W604L"), "123"), clsCommon.ErrStrConcat("10", "車台番号", Msg("W116D", "車台番号"), "12A"),
+                                    clsCommon.ErrStrConcat("23", "全長", Msg("W102D", "全長", "0", "99.999"), "100"),
+                                    clsCommon.ErrStrConcat("33,34,35,36", "ホイールベース：前輪1-2軸間,ホイールベース,ホイールベース：後輪1-2軸間,ホイールベース：後輪2-3軸間",
+                                                 Msg("W605L", "ホイールベース（合計）", "ホイールベース：前輪1-2軸間", "ホイールベース", "ホイールベース：後輪1-2軸間", "ホイールベース：後輪2-3軸間", "99.999"), "100.5")}
+            Assert.Contains(part, text)
+        Next
+    End Sub
+
 End Class
