@@ -878,6 +878,7 @@ Partial Public Class ER130
                     txtGendokiKatashiki.BackColor = clsConst.COLORS.CTRL_KODOKA_BACKCOLOR
                 End If
             End If
+            frmDakokuGenkata.Dispose()
 
         Catch ex As Exception
             ' エラー内容をダイアログに表示

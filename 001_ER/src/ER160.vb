@@ -20,9 +20,9 @@ Public Class ER160
 
             '職権打刻マスタを取得
             Me.m_objDakoku = InitPreEntryMaster.GetMasterTable(InitPreEntryMasterKbn.ShokkenDakoku)
-            cmbDakoku.DataSource = Me.m_objDakoku
             cmbDakoku.DisplayMember = Me.m_objDakoku.Value1Column.ColumnName
             cmbDakoku.ValueMember = Me.m_objDakoku.CdColumn.ColumnName
+            cmbDakoku.DataSource = Me.m_objDakoku
 
             '対象型式の設定
             txtDakokuTaisyouData.Text = String.Empty

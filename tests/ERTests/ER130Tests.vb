@@ -329,4 +329,37 @@ Public Class ER130Tests
         Next
     End Sub
 
+    <Fact>
+    Public Sub ShokkenDakokuBuildsTheGendokiKatashikiInER160()
+        Dim state As New List(Of String)
+        WhenShown(Of ER130)(Sub(f)
+                                Input(f, "txtGendokiKatashiki", "A1")
+                                WhenShown(Of ER160)(Sub(d)
+                                                        state.Add(Ctl(d, "txtDakokuTaisyouView").Text & "/" & Ctl(d, "lblDakoku2").Text)
+                                                        Input(d, "cmbDakoku", "東")
+                                                        state.Add(Input(d, "txtDakokuTaisyouData", "1X").ToString())
+                                                        Input(d, "txtDakokuTaisyouData", "12")
+                                                        Press(d, "btnAdd")
+                                                        Input(d, "cmbDakoku", "国")
+                                                        Press(d, "btnAdd")
+                                                        Input(d, "cmbDakoku", "")
+                                                        state.Add(Input(d, "txtDakokuTaisyouData", "ＡＢ").ToString())
+                                                        Input(d, "txtDakokuTaisyouData", "B-2")
+                                                        Press(d, "btnAdd")
+                                                        state.Add(Ctl(d, "txtDakokuTaisyouView").Text)
+                                                        Input(d, "txtDakokuTaisyouData", "CDEFGHIJKLMNOP")
+                                                        Press(d, "btnAdd")
+                                                        Press(d, "btnOK")
+                                                    End Sub)
+                                Press(f, "btnDakokuGenkata")
+                                state.Add(Ctl(f, "txtGendokiKatashiki").Text & "/" & Ctl(f, "txtGendokiKatashiki").Enabled.ToString())
+                                Press(f, "btnRegistration")
+                            End Sub)
+        Press(er120, "btnInsert")
+
+        Assert.Equal({"A1/", "True", "True", "A1-東12東-B-2", "A1-東12東-B-2/False"}, state)
+        Assert.Equal({Msg("W116D"), Msg("W118D"), Msg("W104D", "原動機の型式"), Msg("W117D"), Msg("Q103D")}, Shown)
+        Assert.Equal("A1-東12東-B-2", ReadEntry(NewFile())(24))
+    End Sub
+
 End Class
