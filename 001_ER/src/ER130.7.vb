@@ -52,7 +52,7 @@ Partial Public Class ER130
                 Handles txtJiyuNyuryoku.Validating
         Try
             '行毎に分割
-            Dim arrLines() As String = Split(Me.txtJiyuNyuryoku.Text, vbCrLf)
+            Dim arrLines() As String = Split(Me.txtJiyuNyuryoku.Text.Replace(vbCrLf, vbLf), vbLf)
             'バイト数の判定
             Dim al As Generic.List(Of String) = New Generic.List(Of String)
             For i As Integer = 0 To arrLines.Length - 1

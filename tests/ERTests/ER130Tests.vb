@@ -9,10 +9,12 @@ Public Class ER130Tests
     Private ReadOnly er120 As ER120
 
     ''' <summary>起動前からある2件（管理番号順と更新日時順で並びが逆）</summary>
-    Private ReadOnly seeds As String() = {WriteEntry("ER_20261201090000.dat", "A-001", "20261201090000", "トヨタ"),
-                                          WriteEntry("ER_20261210090000.dat", "A-002", "20261210090000", "日産")}
+    Private ReadOnly seeds As String()
 
     Public Sub New()
+        If Directory.Exists(dataFolder) Then Directory.Delete(dataFolder, True)
+        seeds = {WriteEntry("ER_20261201090000.dat", "A-001", "20261201090000", "トヨタ"),
+                 WriteEntry("ER_20261210090000.dat", "A-002", "20261210090000", "日産")}
         StartEr(dataFolder)
         er120 = MainForm()
         er120.Show()
@@ -277,8 +279,8 @@ Public Class ER130Tests
                                 Input(f, "cmbTireSizeFF", "155*65")
                                 Input(f, "cmbTireSizeFF", "")
                                 Press(f, "btnNext")
-                                state.Add(Input(f, "txtJiyuNyuryoku", String.Join(vbCrLf, Enumerable.Repeat("行", 46))).ToString())
-                                state.Add(Input(f, "txtJiyuNyuryoku", String.Join(vbCrLf, Enumerable.Repeat("行", 45))).ToString())
+                                state.Add(Input(f, "txtJiyuNyuryoku", String.Join(vbLf, Enumerable.Repeat("行", 46))).ToString())
+                                state.Add(Input(f, "txtJiyuNyuryoku", String.Join(vbLf, Enumerable.Repeat("行", 45))).ToString())
                                 Press(f, "btnRegistration")
                                 state.Add(Ctl(f, "lblPage").Text)
                                 Input(f, "txtWheelbase_F1_2", "59.999")
