@@ -343,6 +343,10 @@ Public Class ER120
     Private Sub btnTractor_Click(sender As Object, e As EventArgs) Handles btnTractor.Click
         Me.Hide()
         'ER140画面起動
-        ER140.ShowDialog()
+        ' ER140 disposes itself only when it closes normally; after an Abort (DataFolder2 missing)
+        ' it is disposed here, so the next click opens a fresh list that loads the folder again.
+        Using list As ER140 = ER140
+            list.ShowDialog()
+        End Using
     End Sub
 End Class

@@ -66,16 +66,16 @@ Public Class ER140
     Private Sub ER140_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Try
 
-            ' Abort marks the error path, so logging and the return to ER120 are skipped.
+            ' Abort marks the error path, so logging and disposing are skipped there. ER120 hid
+            ' itself before opening this screen, so it is shown again on both paths.
             If Not DialogResult.Abort.Equals(Me.DialogResult) Then
                 clsLog.logger.Info(Me.Name & "画面終了")
 
                 Me.DialogResult = DialogResult.OK
                 MyBase.Dispose()
 
-                ER120.Show()
-
             End If
+            ER120.Show()
 
         Catch ex As Exception
 
@@ -440,7 +440,7 @@ Public Class ER140
                         clsLog.logger.Error(Messages(i))
                         MessageManager.DispMessagetext(Messages(i), MessageBoxIcon.Error)
                     Next
-                    ' Abort makes FormClosing skip the return to ER120.
+                    ' Abort makes FormClosing skip the end log.
                     Me.DialogResult = DialogResult.Abort
                     Exit Sub
                 End If
@@ -509,7 +509,7 @@ Public Class ER140
                         modCommon.dtKeninReq.Rows.Add(aryText)
                     Else
                         ' A file with the wrong field count is logged and skipped, not loaded.
-                        clsLog.logger.Warn(MessageManager.GetMessage("W105L", "新規検査等届出書", strPath))
+                        clsLog.logger.Warn(MessageManager.GetMessage("W105L", "牽引車・被牽引車", strPath))
                     End If
 
                     sr.Close()

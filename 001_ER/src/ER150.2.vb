@@ -136,9 +136,9 @@ Partial Public Class ER150
 
 
         Try
-            ' Only a Cancel result checks for unsaved edits; any other result closes without
-            ' asking and is reported as OK.
-            If DialogResult.Cancel.Equals(DialogResult) Then
+            ' Only a Cancel result checks for unsaved edits (None too: Mono leaves a modal Close at
+            ' None); any other result closes without asking and is reported as OK.
+            If DialogResult.Cancel.Equals(DialogResult) OrElse DialogResult.None.Equals(DialogResult) Then
                 Dim isUpdate As Boolean = False
                 Dim dtCheckChange As DataTable = GetWorkDataTable()
 

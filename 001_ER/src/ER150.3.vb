@@ -504,7 +504,7 @@ Partial Public Class ER150
         Else
             '登録データ識別の為、日時をファイル名に含める
             Dim fileFormatString As String = DateTime.Now.ToString(dateFormat)
-            outputFilePath = My.Settings.DataFolder2 & "\" & "ERT_" & fileFormatString & ".dat" 'ファイルパス
+            outputFilePath = IO.Path.Combine(My.Settings.DataFolder2, "ERT_" & fileFormatString & ".dat") 'ファイルパス
         End If
 
         '出力データテーブルのファイル出力が正常に完了した場合
