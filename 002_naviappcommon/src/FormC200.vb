@@ -15,7 +15,7 @@ Public Class FormC200
     Private Const cstC200_E002 As String = "C200-E002"              '入力されたものは職員IDではありません。
     Private Const cstC200_E003 As String = "C200-E003"              '入力されたものは無効な職員IDです。
     Private Const cstC200_E004 As String = "C200-E004"              '使用されているポートは存在しません。
-    Private Const cstC200_E005 As String = "C200-E004"              '使用されているポートは既に使用されています。
+    Private Const cstC200_E005 As String = "C200-E005"              '使用されているポートは既に使用されています。
     Private Const cstTITLE_ERROR As String = "障害発生"             'エラー画面タイトル
     Private Const cstORACLE_ERROR_CODE As String = "C999-E001"      'エラーコード
     Private Const cstOTHER_ERROR_CODE As String = "C999-E002"       'エラーコード
@@ -142,14 +142,14 @@ Public Class FormC200
             End Select
             intRtn = m_bcdRdr.Connect(m_lngPortNo)
 
-            ' Connect results -4 and -5 both show E004 and clear m_bolOpen, so Shown does not
+            ' Connect results -4 (E004) and -5 (E005) clear m_bolOpen, so Shown does not
             ' start reading. The dialog then stays open until the cancel button is pressed.
             If intRtn = -4 Then
                 lblResult.Text = MessageFileManager.GetMessage(cstC200_E004, Nothing)
                 lblResult.Visible = True
                 m_bolOpen = False
             ElseIf intRtn = -5 Then
-                lblResult.Text = MessageFileManager.GetMessage(cstC200_E004, Nothing)
+                lblResult.Text = MessageFileManager.GetMessage(cstC200_E005, Nothing)
                 lblResult.Visible = True
                 m_bolOpen = False
             End If

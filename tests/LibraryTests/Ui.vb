@@ -7,6 +7,8 @@ Public Module Ui
                 Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
                 If f Is Nothing Then Return
                 RemoveHandler Application.Idle, h
+                Application.DoEvents()
+                If Environment.GetEnvironmentVariable("NAVI_SHOT") IsNot Nothing Then f.Refresh() : Application.DoEvents() : Process.Start("import", "-window root /tmp/shots/" & f.Name & "-" & Now.Ticks & ".png").WaitForExit() 'SHOT
                 act(f)
             End Sub
         AddHandler Application.Idle, h
@@ -26,8 +28,10 @@ Public Module Ui
         Return f.Controls.Find(name, True)(0)
     End Function
 
+    ''' <summary>Clicks a button; one the form cannot select while its own loop runs (FormC400) gets its Click raised directly.</summary>
     Public Sub Click(f As Control, name As String)
-        DirectCast(Find(f, name), Button).PerformClick()
+        Dim b = DirectCast(Find(f, name), Button)
+        If b.CanSelect Then b.PerformClick() Else GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(b, {EventArgs.Empty})
     End Sub
 
     Public Function Msg(id As String, ParamArray rep As String()) As String
