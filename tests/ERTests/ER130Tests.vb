@@ -230,6 +230,8 @@ Public Class ER130Tests
     Public Sub BackWithChangesAsksQ104DAndWritesNothing()
         WhenShown(Of ER130)(Sub(f) Press(f, "btnBack"))
         Press(er120, "btnInsert")
+        WhenShown(Of ER130)(Sub(f) Press(f, "btnBack"))
+        PressCell(Grid(), 8, 0)
         Assert.Empty(Shown)
         Dim stayed As Boolean
         WhenShown(Of ER130)(Sub(f)
