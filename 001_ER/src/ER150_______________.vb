@@ -584,9 +584,9 @@ Partial Public Class ER150
             rikuun = InitPreEntryMaster.GetMasterTable(InitPreEntryMasterKbn.ShokkenDakoku)
             ' The chassis-number code combo uses the same ShokkenDakoku master as the office
             ' combos. setEntry sets its Text, so it matches by display text rather than by Cd.
-            cmbShadaiNoCd.DataSource = rikuun
             cmbShadaiNoCd.DisplayMember = rikuun.Value1Column.ColumnName
             cmbShadaiNoCd.ValueMember = rikuun.CdColumn.ColumnName
+            cmbShadaiNoCd.DataSource = rikuun
 
             Dim rikuun1 As InitPreEntryMasterDs.InitPreEntryMasterDataTable
             rikuun1 = InitPreEntryMaster.GetMasterTable(InitPreEntryMasterKbn.ShokkenDakoku)

@@ -59,7 +59,7 @@ Public Class ER150Tests
     Public Sub NewEntryOfTwoPagesIsWrittenAsA108FieldFileAndListed()
         Dim state As New List(Of String)
         WhenShown(Of ER150)(Sub(f)
-                                state.Add(f.Text.Split(" "c)(0) & "/" & CType(Ctl(f, "rdoKeninShu1"), RadioButton).Checked)
+                                state.Add(f.Text.Split(" "c)(0) & "/" & CType(Ctl(f, "rdoKeninShu1"), RadioButton).Checked & "/" & Ctl(f, "lblShadaiNoCd").Text)
                                 Input(f, "txtKanriNo", "T-001")
                                 Input(f, "cmbShadaiNoCd", "東")
                                 Input(f, "txtShadaiNo", "12345")
@@ -81,7 +81,7 @@ Public Class ER150Tests
                    state.Add(String.Join(",", Listed(f)))
                End Sub)
 
-        Assert.Equal({"ER150：牽引車・被牽引車入力（新規）/True", "2／2/True", "T-001"}, state)
+        Assert.Equal({"ER150：牽引車・被牽引車入力（新規）/True/", "2／2/True", "T-001"}, state)
         Assert.Equal({Msg("Q106D")}, Shown)
         Dim file As String = Directory.GetFiles(data2).Single()
         Assert.Matches("ERT_\d{14}\.dat$", file)
