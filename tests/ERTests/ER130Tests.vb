@@ -339,6 +339,13 @@ Public Class ER130Tests
         WhenShown(Of ER130)(Sub(f)
                                 Input(f, "txtGendokiKatashiki", "A1")
                                 WhenShown(Of ER160)(Sub(d)
+                                                        Press(d, "btnDel")
+                                                        state.Add(Ctl(d, "txtDakokuTaisyouView").Text)
+                                                        Press(d, "btnExit")
+                                                    End Sub)
+                                Press(f, "btnDakokuGenkata")
+                                state.Add(Ctl(f, "txtGendokiKatashiki").Text)
+                                WhenShown(Of ER160)(Sub(d)
                                                         state.Add(Ctl(d, "txtDakokuTaisyouView").Text & "/" & Ctl(d, "lblDakoku2").Text)
                                                         Input(d, "cmbDakoku", "東")
                                                         state.Add(Input(d, "txtDakokuTaisyouData", "1X").ToString())
@@ -361,7 +368,7 @@ Public Class ER130Tests
                             End Sub)
         Press(er120, "btnInsert")
 
-        Assert.Equal({"A1/", "True", "True", "A1-東12東-B-2", "A1-東12東-B-2/False"}, state)
+        Assert.Equal({"", "A1", "A1/", "True", "True", "A1-東12東-B-2", "A1-東12東-B-2/False"}, state)
         Assert.Equal({Msg("W116D"), Msg("W118D"), Msg("W104D", "原動機の型式"), Msg("W117D"), Msg("Q103D")}, Shown)
         Assert.Equal("A1-東12東-B-2", ReadEntry(NewFile())(24))
     End Sub
