@@ -50,16 +50,16 @@ Public Class BaseForm
             '   トレースバーにヘッダーのコレクションをセットする
             '	　※開始処理は必ず最初に行うこと
             '------------------------------------------------------------------------------------
-            Dim _sTraceLabelName As String = "glblTrace_"
-            Dim _sTraceArrowLabelName As String = "glblTraceArrow_"
-            Dim _TraceLable As Label = Nothing
+            Dim _sTraceLabelName As String = "rdBtnTrace_"
+            Dim _sTraceArrowLabelName As String = "lblTraceArrow_"
+            Dim _TraceLable As Control = Nothing
             Dim _TraceArror As Label = Nothing
 
             With Me
                 ' Entry i is shown in the header control whose name ends in i. Arrow i-1 sits in
                 ' front of entry i, so entry 0 has no arrow.
                 For i As Integer = 0 To .lstTraceCaption.Count() - 1
-                    _TraceLable = CType(.plHeader.Controls.Item(_sTraceLabelName & i.ToString()), Label)
+                    _TraceLable = .plHeader.Controls.Item(_sTraceLabelName & i.ToString())
                     _TraceArror = Nothing
                     If i <> 0 Then
                         '   ヘッダーのトレース矢印が0以外の場合は矢印ラベルを取得

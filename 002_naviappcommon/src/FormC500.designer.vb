@@ -153,7 +153,7 @@ Partial Class FormC500
         Me.dgvList.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle6
         Me.dgvList.ColumnHeadersHeight = 36
         Me.dgvList.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
-        Me.dgvList.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.txtKoumokuName, Me.txtTourokuDate, Me.txtTourokusha, Me.txtKakuninDate, Me.txtKakuninsha, Me.btnSyousaiHyouji, Me.txtGaikanType, Me.txtGaikanSyousai1, Me.txtGaikanSyousai2, Me.txtGaikanSyousai3, Me.txtGaikanSyousai4, Me.txtGaikanSyousai5, Me.txtGaikanSyousai6})
+        Me.dgvList.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.btnSyousaiHyouji, Me.txtKoumokuName, Me.txtTourokuDate, Me.txtTourokusha, Me.txtKakuninDate, Me.txtKakuninsha, Me.txtGaikanType, Me.txtGaikanSyousai1, Me.txtGaikanSyousai2, Me.txtGaikanSyousai3, Me.txtGaikanSyousai4, Me.txtGaikanSyousai5, Me.txtGaikanSyousai6})
         DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle10.BackColor = System.Drawing.SystemColors.Window
         DataGridViewCellStyle10.Font = New System.Drawing.Font("ＭＳ ゴシック", 24.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
