@@ -307,7 +307,7 @@ Public Class FtpManager
                         oCreateDirResponse = Me.getFtpResponse(oWebRequest)
                         oCreateDirResponse.Close()
                         If Not (Me.checkStatusCode(oCreateDirResponse.StatusCode)) Then
-                            Throw New ApplicationException(oWebResponse.StatusDescription)
+                            Throw New ApplicationException(oCreateDirResponse.StatusDescription)
                         Else
                             m_currentUri = uriTarget
                         End If
