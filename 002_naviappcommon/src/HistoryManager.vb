@@ -426,6 +426,8 @@ Public Class HistoryManager
             End If
 
             '判定結果を初期化
+            m_dtResultShisa.Rows.Clear()
+            m_dtResultShisa.Rows.Add()
             m_dtDispJudge = m_dtResultShisa.Copy
 
             '空行を設定するためのValue
@@ -570,6 +572,8 @@ Public Class HistoryManager
             End If
 
             '判定結果を初期化
+            m_dtResultShisa.Rows.Clear()
+            m_dtResultShisa.Rows.Add()
             m_dtDispJudge = m_dtResultShisa.Copy
 
             '空行を設定するためのValue

@@ -1,0 +1,30 @@
+''' <summary>HistoryManager, JutenSharyouManager, MoshiukeManager, GaikanShinsaManager and the review tables' helpers on test vehicles.</summary>
+Public Class ReviewHistoryTests
+
+    ''' <summary>Vehicle 96001: visual check 1 × then ○; vehicle 96002: ○ only.</summary>
+    Private Shared Sub AddReviews()
+        TestDb.Exec("DELETE FROM T_SHAKEN WHERE JIMUSHO_CODE = '001' AND SHAKEN_ID IN (96001, 96002)",
+                    "DELETE FROM T_HOAN_SHINSA WHERE JIMUSHO_CODE = '001' AND SHAKEN_ID IN (96001, 96002)",
+                    "INSERT INTO T_SHAKEN (JIMUSHO_CODE, SHAKEN_ID, OPTION_H_TSUSAN_COUNT_1) VALUES ('001', 96001, 2)",
+                    "INSERT INTO T_SHAKEN (JIMUSHO_CODE, SHAKEN_ID, OPTION_H_TSUSAN_COUNT_1) VALUES ('001', 96002, 1)",
+                    "INSERT INTO T_HOAN_SHINSA (JIMUSHO_CODE, SHAKEN_ID, TSUSAN_COUNT, OPTION_NO, PAY_COUNT, RESULT_GAIKAN1, RESULT_A) VALUES ('001', 96001, 1, 1, 1, 20, 10)",
+                    "INSERT INTO T_HOAN_SHINSA (JIMUSHO_CODE, SHAKEN_ID, TSUSAN_COUNT, OPTION_NO, PAY_COUNT, RESULT_GAIKAN1) VALUES ('001', 96001, 2, 1, 1, 10)",
+                    "INSERT INTO T_HOAN_SHINSA (JIMUSHO_CODE, SHAKEN_ID, TSUSAN_COUNT, OPTION_NO, PAY_COUNT, RESULT_GAIKAN1, RESULT_A) VALUES ('001', 96002, 1, 1, 1, 10, 10)")
+    End Sub
+
+    <Fact>
+    Public Sub HistoryMergesRoundsAndReportsNonConformityPerVehicle()
+        AddReviews()
+        Dim dba As New DBAccess(TestDb.ConnectionString)
+        Dim m As New HistoryManager()
+        m.JimushoCode = "001" : m.ShakenId = 96001 : m.TsusanCount = 9 : m.OptionNo = 1 : m.PayCount = 1
+        Assert.Equal(0L, m.infoShinsa(dba))
+        Assert.Equal("×→○", m.ResultShisa.Rows(0)("RESULT_GAIKAN1"))
+        Assert.True(m.HasHoanFutekigo(dba))
+        ' The same manager, turned to a vehicle with no non-conformity.
+        m.ShakenId = 96002
+        Assert.False(m.HasHoanFutekigo(dba))
+        Assert.Equal("", m.getFutekigoFullList(dba))
+        Assert.Equal("○", m.ResultShisa.Rows(0)("RESULT_GAIKAN1"))
+    End Sub
+End Class
