@@ -437,8 +437,6 @@ Public Class HistoryManager
             strNextValue = String.Empty         'カラムに設定する値
             strNextFutekigo = String.Empty
 
-            ' Only the copy for display is renewed here. The merge continues from the values
-            ' currently held in m_dtResultShisa, which only infoShinsa resets to an empty row.
             For Each drJudge As DataRow In dtJudge.Rows
                 For Each dcJudge As DataColumn In dtJudge.Columns
                     Select Case dcJudge.ColumnName.ToString
