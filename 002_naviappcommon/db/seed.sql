@@ -72,3 +72,7 @@ INSERT INTO M_JIMUSHO (JIMUSHO_CODE, JIMUSHO_NAME, JIMUSHO_SHOW, ORDER_ID, IS_WE
 INSERT INTO M_SHINSA_COURSE (JIMUSHO_CODE, COURSE_ID, ORDER_ID, COURSE_NAME, SHINSA_JUN_HARE, SHINSA_JUN_AME) VALUES
 ('001', '1', 1, '第１コース', 1, 1),
 ('001', '2', 2, '第２コース', 1, 1);
+
+-- Non-conformity texts (level 0 item, 1 part, 2 state, 3 detail) for code 01-001-001-001.
+INSERT INTO M_FUTEKIGO (TYPE_CODE, LIST_LEVEL, PARENT_ID, NAIYO_GROUP, LIST_ID, LIST_TEXT) VALUES
+(22, 0, 0, 0, 1, '同一性'), (22, 1, 1, 0, 1, '車台番号'), (22, 2, 1, 1, 1, '打刻不鮮明'), (22, 3, 1, 1, 1, '－');

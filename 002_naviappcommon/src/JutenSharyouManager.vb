@@ -322,6 +322,7 @@ Public Class JutenSharyouManager
 
             '一件取得
             For Each drBase In dt.Rows
+                strFutekigo1 = String.Empty : strFutekigo2 = String.Empty : strFutekigo3 = String.Empty
 
                 ' Each code is pasted inside a quoted SQL literal below, so single quotes are
                 ' doubled. Otherwise a quote in a code would end the literal.
