@@ -45,4 +45,61 @@ Public Class ReviewHistoryTests
         Assert.Equal("不適合多数[不適合箇所:、同一性－－、]", lines(2))
         Assert.Contains("盗難届あり", lines(3))
     End Sub
+
+    Private Shared Sub AddInspector()
+        TestDb.Exec("DELETE FROM M_SHOKUIN WHERE SHOKUIN_ID = 'MS0001'", "INSERT INTO M_SHOKUIN (SHOKUIN_ID, SHOKUIN_NAME) VALUES ('MS0001', '検査 MS0001')")
+    End Sub
+
+    <Fact>
+    Public Sub HandoverLinesListPendingChecks()
+        AddInspector()
+        TestDb.Exec("DELETE FROM T_CHECK_SHINSA WHERE SHAKEN_ID = 96003", "DELETE FROM T_CHECK_KINSO WHERE SHAKEN_ID = 96003",
+                    "INSERT INTO T_CHECK_SHINSA (JIMUSHO_CODE, SHAKEN_ID, PAY_COUNT, OPTION_NO, IS_YUKO, CHECK_STATE, ENTRY_SHOKUIN_ID, ENTRY_FUNCTION, JUDGE_POSITION) VALUES ('001', 96003, 1, 1, '1', '0', 'MS0001', 1, 23)",
+                    "INSERT INTO T_CHECK_SHINSA (JIMUSHO_CODE, SHAKEN_ID, PAY_COUNT, OPTION_NO, IS_YUKO, CHECK_STATE, ENTRY_SHOKUIN_ID, ENTRY_FUNCTION, JUDGE_POSITION) VALUES ('001', 96003, 1, 1, '1', '1', 'MS0001', 1, 24)",
+                    "INSERT INTO T_CHECK_KINSO (JIMUSHO_CODE, SHAKEN_ID, PAY_COUNT, OPTION_NO, IS_YUKO, CHECK_STATE, ENTRY_SHOKUIN_ID, ENTRY_FUNCTION, MEASURE_VALUE1) VALUES ('001', 96003, 1, 1, '1', '0', 'PW9999', 2, 90)")
+        Dim dba As New DBAccess(TestDb.ConnectionString)
+        Dim list As New DataTable()
+        Dim moshiuke As New MoshiukeManager()
+        moshiuke.GetShinsaMoshiuke(dba, "001", 96003, 1, 1, list)
+        Assert.Equal({"検査 MS0001:受付[外観１再確認]"}, list.Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString()))
+        Dim gaikan As New DataTable()
+        Call New GaikanShinsaManager().GetGaikanMoshiukeru(dba, "001", 96003, 1, 1, gaikan)
+        Assert.Equal(1, gaikan.Rows.Count)
+        Assert.StartsWith("PW9999:計測[", gaikan.Rows(0)(0).ToString())
+        Assert.Contains("確認要", gaikan.Rows(0)(0).ToString())
+    End Sub
+
+    <Fact>
+    Public Sub ShakenIdsComeFromTheSequenceAndResetsClearResults()
+        Dim dba As New DBAccess(TestDb.ConnectionString)
+        dba.Open()
+        Dim first = New TblTShaken().GetIssueID(dba)
+        Assert.Equal(first + 1, New TblTShaken().GetIssueID(dba))
+        TestDb.Exec("DELETE FROM T_SHAKEN WHERE JIMUSHO_CODE = '001' AND SHAKEN_ID = 96004", "DELETE FROM T_SHINSA_RESET WHERE SHAKEN_ID = 96004",
+                    "INSERT INTO T_SHAKEN (JIMUSHO_CODE, SHAKEN_ID, OPTION_H_RESULT_1, OPTION_K_RESULT_2) VALUES ('001', 96004, '1', '2')",
+                    "INSERT INTO T_SHINSA_RESET (SHAKEN_ID, RESET_HOAN, RESET_KEISOKU, PAY_COUNT) VALUES (96004, '0', '0', 1)")
+        Dim reset As New ShinsReset()
+        reset.ShakenRusultClear(dba, "001", 96004)
+        reset.UpdateShakenReset(dba, 96004, 2)
+        dba.Close()
+        Assert.Equal("||", String.Join("|", TestDb.Query("SELECT OPTION_H_RESULT_1, OPTION_K_RESULT_2, OPTION_K_RESULT_1 FROM T_SHAKEN WHERE SHAKEN_ID = 96004").Rows(0).ItemArray))
+        Assert.Equal("0|1", String.Join("|", TestDb.Query("SELECT RESET_HOAN, RESET_KEISOKU FROM T_SHINSA_RESET WHERE SHAKEN_ID = 96004").Rows(0).ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub CombosAndLookUpsReadTheCodeMaster()
+        AddInspector()
+        Dim dba As New DBAccess(TestDb.ConnectionString)
+        Dim combo As New ComboBox()
+        Utility.SetComboBox(combo, TestDb.ConnectionString, "C003", True)
+        Dim rows = DirectCast(combo.DataSource, DataTable).Rows
+        Assert.Equal("|新規検査|継続検査|構造等変更検査|予備検査", String.Join("|", rows.Cast(Of DataRow)().Select(Function(r) r("LIST_TEXT").ToString())))
+        Utility.SetComboBox(combo, dba, "C006")
+        Assert.Equal("km", DirectCast(combo.DataSource, DataTable).Rows(0)(combo.DisplayMember))
+        Assert.Equal("不適合車両", Utility.ChangeMCode(dba, "C013", "3"))
+        Assert.Equal("合格", Utility.ChangeMCode(dba, "C009", "1", 1))
+        Assert.Equal("検査 MS0001", Utility.ChangeShokuinID(dba, "MS0001"))
+        Assert.Equal("5", Utility.GetHanteiLevel(dba, "101"))
+        Assert.Equal("9", Utility.GetHanteiLevel(dba, "199"))
+    End Sub
 End Class
