@@ -76,3 +76,7 @@ INSERT INTO M_SHINSA_COURSE (JIMUSHO_CODE, COURSE_ID, ORDER_ID, COURSE_NAME, SHI
 -- Non-conformity texts (level 0 item, 1 part, 2 state, 3 detail) for code 01-001-001-001.
 INSERT INTO M_FUTEKIGO (TYPE_CODE, LIST_LEVEL, PARENT_ID, NAIYO_GROUP, LIST_ID, LIST_TEXT) VALUES
 (22, 0, 0, 0, 1, '同一性'), (22, 1, 1, 0, 1, '車台番号'), (22, 2, 1, 1, 1, '打刻不鮮明'), (22, 3, 1, 1, 1, '－');
+-- Brake (type 29) code 90-102-001-001, and the side-slip (type 28) item of the same group 90.
+INSERT INTO M_FUTEKIGO (TYPE_CODE, LIST_LEVEL, PARENT_ID, NAIYO_GROUP, LIST_ID, LIST_TEXT) VALUES
+(29, 0, 0, 0, 90, 'ブレーキ'), (29, 1, 90, 0, 102, '制動力'), (29, 2, 102, 90, 1, '不足'), (29, 3, 1, 102, 1, '－'),
+(28, 0, 0, 0, 90, 'サイドスリップ');

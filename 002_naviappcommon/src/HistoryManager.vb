@@ -1862,11 +1862,15 @@ Public Class HistoryManager
             sb.AppendLine("  AND A.LIST_LEVEL = 0")
             sb.AppendLine("  AND A.LIST_ID    = SUBSTR(" & Utility.AddSQuot(strCode) & ",1,2)")
             sb.AppendLine("  AND A.TYPE_CODE  = ")
-            ' Only prefixes 01 and 90 are mapped here, to TYPE_CODE 22 and 28. Every other prefix
-            ' uses 99.
+            ' Prefix 01 maps to TYPE_CODE 22, 90101..90106 to 28, 29, 30, 31, 32, 27; every other code uses 99.
             sb.AppendLine("                      DECODE(SUBSTR(" & Utility.AddSQuot(strCode) & ", 1, 2), '01', 22,")
-            sb.AppendLine("                      DECODE(SUBSTR(" & Utility.AddSQuot(strCode) & ", 1, 2), '90', 28,")
-            sb.AppendLine("                      99))")
+            sb.AppendLine("                      DECODE(SUBSTR(" & Utility.AddSQuot(strCode) & ", 1, 5), '90101', 28,")
+            sb.AppendLine("                      DECODE(SUBSTR(" & Utility.AddSQuot(strCode) & ", 1, 5), '90102', 29,")
+            sb.AppendLine("                      DECODE(SUBSTR(" & Utility.AddSQuot(strCode) & ", 1, 5), '90103', 30,")
+            sb.AppendLine("                      DECODE(SUBSTR(" & Utility.AddSQuot(strCode) & ", 1, 5), '90104', 31,")
+            sb.AppendLine("                      DECODE(SUBSTR(" & Utility.AddSQuot(strCode) & ", 1, 5), '90105', 32,")
+            sb.AppendLine("                      DECODE(SUBSTR(" & Utility.AddSQuot(strCode) & ", 1, 5), '90106', 27,")
+            sb.AppendLine("                      99)))))))")
 
             Dim strNaiyo As String
 

@@ -492,12 +492,16 @@ Public Class TblTHoanFutekigo
 
             'ヘッド整備はTYPE_CODEが異なるため判定条件を分岐
             sbSql.AppendLine("  AND A.TYPE_CODE  = ")
-            ' TYPE_CODE follows the top-level slice: '01' gives 22, '90' gives 28 and anything
-            ' else gives 99. A new top-level group with its own type must be added to this nested
-            ' DECODE.
+            ' TYPE_CODE follows the code: '01' gives 22, 90101..90106 give 28, 29, 30, 31, 32, 27 and
+            ' anything else gives 99.
             sbSql.AppendLine("                      DECODE(SUBSTR(" & Utility.AddSQuot(strFutekigoCode) & ", 1, 2), '01', 22,")
-            sbSql.AppendLine("                      DECODE(SUBSTR(" & Utility.AddSQuot(strFutekigoCode) & ", 1, 2), '90', 28,")
-            sbSql.AppendLine("                      99))")
+            sbSql.AppendLine("                      DECODE(SUBSTR(" & Utility.AddSQuot(strFutekigoCode) & ", 1, 5), '90101', 28,")
+            sbSql.AppendLine("                      DECODE(SUBSTR(" & Utility.AddSQuot(strFutekigoCode) & ", 1, 5), '90102', 29,")
+            sbSql.AppendLine("                      DECODE(SUBSTR(" & Utility.AddSQuot(strFutekigoCode) & ", 1, 5), '90103', 30,")
+            sbSql.AppendLine("                      DECODE(SUBSTR(" & Utility.AddSQuot(strFutekigoCode) & ", 1, 5), '90104', 31,")
+            sbSql.AppendLine("                      DECODE(SUBSTR(" & Utility.AddSQuot(strFutekigoCode) & ", 1, 5), '90105', 32,")
+            sbSql.AppendLine("                      DECODE(SUBSTR(" & Utility.AddSQuot(strFutekigoCode) & ", 1, 5), '90106', 27,")
+            sbSql.AppendLine("                      99)))))))")
 
             strListText = typDba.ExecRTxt(sbSql.ToString)
 

@@ -102,4 +102,12 @@ Public Class ReviewHistoryTests
         Assert.Equal("5", Utility.GetHanteiLevel(dba, "101"))
         Assert.Equal("9", Utility.GetHanteiLevel(dba, "199"))
     End Sub
+
+    <Fact>
+    Public Sub NonConformityTextFollowsTheMeasuredItemOfItsCode()
+        TestDb.Exec("DELETE FROM T_HOAN_FUTEKIGO WHERE JIMUSHO_CODE = '001' AND SHAKEN_ID = 96005",
+                    "INSERT INTO T_HOAN_FUTEKIGO (JIMUSHO_CODE, SHAKEN_ID, TSUSAN_COUNT, LIST_ID, FUTEKIGO_CODE, LIST_HANTEI) VALUES ('001', 96005, 1, 1, '90102001001', 20)")
+        Dim futekigo As New TblTHoanFutekigo With {.Jimusho_code = "001", .Shaken_id = 96005}
+        Assert.Equal("×　　 ブレーキ-制動力-不足-", futekigo.SelectFutekigoDispList(New DBAccess(TestDb.ConnectionString)))
+    End Sub
 End Class

@@ -8,7 +8,6 @@ Public Module Ui
                 If f Is Nothing Then Return
                 RemoveHandler Application.Idle, h
                 Application.DoEvents()
-                If Environment.GetEnvironmentVariable("NAVI_SHOT") IsNot Nothing Then f.Refresh() : Application.DoEvents() : Process.Start("import", "-window root /tmp/shots/" & f.Name & "-" & Now.Ticks & ".png").WaitForExit() 'SHOT
                 act(f)
             End Sub
         AddHandler Application.Idle, h
