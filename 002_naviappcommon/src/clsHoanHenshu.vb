@@ -467,7 +467,7 @@ Friend Class clsHoanHenshu
             strSQL.AppendLine("  And C.LIST_LEVEL = 2")
             strSQL.AppendLine(String.Format("And C.LIST_ID = Substr('{0}',6,3)", strCode))
             strSQL.AppendLine(String.Format("And C.NAIYO_GROUP = Substr('{0}',1,2)", strCode))
-            strSQL.AppendLine("  And C.TYPE_CODE = C.TYPE_CODE")
+            strSQL.AppendLine("  And C.TYPE_CODE = A.TYPE_CODE")
             strSQL.AppendLine("Left Join M_FUTEKIGO D")
             strSQL.AppendLine("On D.PARENT_ID = C.LIST_ID")
             strSQL.AppendLine("  And D.LIST_LEVEL = 3")
