@@ -1219,6 +1219,8 @@ Public Class HistoryManager
                                         strFutekigo = "排出ガス(PM)-不適合"
                                     Case "2"
                                         strFutekigo = "排出ガス(DS)-不適合"
+                                    Case Else
+                                        strFutekigo = "排出ガス(PM/DS)-不適合"
                                 End Select
                                 strUpdateShokuin = m_dtShinsaPMDS.Rows(0)("SHOKUIN_ID").ToString
                             Else
@@ -1358,6 +1360,8 @@ Public Class HistoryManager
                                         strFutekigo = "排出ガス(PM)-不適合"
                                     Case "2"
                                         strFutekigo = "排出ガス(DS)-不適合"
+                                    Case Else
+                                        strFutekigo = "排出ガス(PM/DS)-不適合"
                                 End Select
                             Else
                                 strFutekigo = "排出ガス(PM/DS)-不適合"

@@ -129,4 +129,19 @@ Public Class ReviewHistoryTests
                    Invoke(henshu, {New DBAccess(TestDb.ConnectionString), "90102001001"})
         AppDomain.CurrentDomain.SetData("out", text)
     End Sub
+
+    <Fact>
+    Public Sub ExhaustNonConformityIsLabelledAsExhaust()
+        TestDb.Exec("DELETE FROM T_SHAKEN WHERE JIMUSHO_CODE = '001' AND SHAKEN_ID = 96006",
+                    "DELETE FROM T_HOAN_SHINSA WHERE JIMUSHO_CODE = '001' AND SHAKEN_ID = 96006",
+                    "DELETE FROM T_HOAN_SOKUTEI_DSPM WHERE JIMUSHO_CODE = '001' AND SHAKEN_ID = 96006",
+                    "INSERT INTO T_SHAKEN (JIMUSHO_CODE, SHAKEN_ID, OPTION_H_TSUSAN_COUNT_1) VALUES ('001', 96006, 1)",
+                    "INSERT INTO T_HOAN_SHINSA (JIMUSHO_CODE, SHAKEN_ID, TSUSAN_COUNT, OPTION_NO, PAY_COUNT, RESULT_H, RESULT_DSPM) VALUES ('001', 96006, 1, 1, 1, 10, 20)",
+                    "INSERT INTO T_HOAN_SOKUTEI_DSPM (JIMUSHO_CODE, SHAKEN_ID, TSUSAN_COUNT, YUKO_FLAG, SHOKUIN_ID, OP_TYPE) VALUES ('001', 96006, 1, 1, 'MS0001', 0)")
+        Dim m As New HistoryManager()
+        m.JimushoCode = "001" : m.ShakenId = 96006 : m.TsusanCount = 1 : m.OptionNo = 1 : m.PayCount = 1
+        Assert.Equal(0L, m.infoShinsa(New DBAccess(TestDb.ConnectionString)))
+        Dim row = m.FutekigoBatsu.Select("JUDGE_POSITION = 27").Single()
+        Assert.Equal("排出ガス(PM/DS)-不適合", row("LIST_TEXT"))
+    End Sub
 End Class
