@@ -436,6 +436,8 @@ Public Class FormC400
         Dim lngShokaiResult As Long = 0         '照会結果
         Dim typTblTShinsaShokai As New TblTShinsaShokai     '審査照会
 
+        ' Load has already closed the form with an earlier answer (Mono still raises Shown then).
+        If Me.DialogResult = DialogResult.OK Then Exit Sub
         datShokaiCheck = New DataTable()
         ltmSecond = 0
         ltmStart = 0
