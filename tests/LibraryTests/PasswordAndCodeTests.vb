@@ -18,10 +18,10 @@ Public Class PasswordAndCodeTests
 
     ''' <summary>Runs job and returns the message of the FormC903 it shows ("" when none).</summary>
     Private Shared Function Shown(job As Func(Of Long), expected As Long) As String
-        Dim box = AnswerMessage(Of FormC903)()
-        Assert.Equal(expected, job())
-        Application.DoEvents()
-        Return If(box(0), "")
+        Dim result As Long
+        Dim text = AnswerMessage(Of FormC903)(Sub() result = job())
+        Assert.Equal(expected, result)
+        Return If(text, "")
     End Function
 
     <Fact>

@@ -11,12 +11,9 @@ Public Class StartupTests
     ''' <summary>StartInit under a changed setting: its result and the message of the start-up error box.</summary>
     Private Shared Function StartWith(kind As Long, edit As Func(Of String, String)) As Tuple(Of Long, String)
         Dim result As Long
-        Dim box() As String = Nothing
-        WithSetting(edit, Sub()
-                              box = AnswerMessage(Of FormC903)()
-                              result = New InitCheck().StartInit(kind)
-                          End Sub)
-        Return Tuple.Create(result, box(0))
+        Dim text As String = Nothing
+        WithSetting(edit, Sub() text = AnswerMessage(Of FormC903)(Sub() result = New InitCheck().StartInit(kind)))
+        Return Tuple.Create(result, text)
     End Function
 
     <Fact>
@@ -84,9 +81,10 @@ Public Class StartupTests
         Dim original = IO.File.ReadAllText(file)
         Try
             IO.File.WriteAllText(file, original.Replace("<Version>1.0.0</Version>", "<Version> </Version>"))
-            Dim box = AnswerMessage(Of FormC903)()
-            Assert.Equal(CLng(CommonConst.Result.NG), New InitCheck().ConfVersion(dba, 2))
-            Assert.Equal(Msg("C020-E002", "計測"), box(0))
+            Dim result As Long
+            Dim text = AnswerMessage(Of FormC903)(Sub() result = New InitCheck().ConfVersion(dba, 2))
+            Assert.Equal(CLng(CommonConst.Result.NG), result)
+            Assert.Equal(Msg("C020-E002", "計測"), text)
         Finally
             IO.File.WriteAllText(file, original)
         End Try

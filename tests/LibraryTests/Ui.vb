@@ -13,14 +13,25 @@ Public Module Ui
         AddHandler Application.Idle, h
     End Sub
 
-    ''' <summary>Answers the next FormC901/C902/C903 with OK and returns a box that receives its message.</summary>
-    Public Function AnswerMessage(Of T As Form)() As String()
-        Dim box(0) As String
-        OnDialog(Of T)(Sub(f)
-                           box(0) = Find(f, "lblMessage").Text
-                           Click(f, "btnOK")
-                       End Sub)
-        Return box
+    ''' <summary>Runs job, answering a FormC901/C902/C903 it shows with OK; returns that box's message (Nothing when none).</summary>
+    Public Function AnswerMessage(Of T As Form)(job As Action) As String
+        Dim text As String = Nothing
+        Dim h As EventHandler = Nothing
+        h = Sub(s, e)
+                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                If f Is Nothing Then Return
+                RemoveHandler Application.Idle, h
+                Application.DoEvents()
+                text = Find(f, "lblMessage").Text
+                Click(f, "btnOK")
+            End Sub
+        AddHandler Application.Idle, h
+        Try
+            job()
+        Finally
+            RemoveHandler Application.Idle, h
+        End Try
+        Return text
     End Function
 
     Public Function Find(f As Control, name As String) As Control
