@@ -2,10 +2,14 @@ Imports GrapeCity.ActiveReports.Export.Pdf.Section
 
 Public Class ER310
 
+    ''' <summary>帳票名（ER320・ER330 は括弧書き用・３軸トレーラ用）</summary>
+    Protected ChohyoName As String = clsConst.chohyoName
+
     Public Function CreateReport(drRow As DataRow, outPath As String) As Boolean
 
         Try
             Dim RP As New ER310RP()
+            RP.Title = ChohyoName
             RP.SetDataRowToReport(drRow)
             RP.Run(False)
 
@@ -26,8 +30,8 @@ Public Class ER310
 
         Catch ex As Exception
             ' キャッチした例外をログに記録する
-            MessageManager.DispMessage("E399D", MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, "新規検査等届出書")
-            clsLog.logger.Error(MessageManager.GetMessage("E399D", "新規検査等届出書"), ex)
+            MessageManager.DispMessage("E399D", MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, ChohyoName)
+            clsLog.logger.Error(MessageManager.GetMessage("E399D", ChohyoName), ex)
             Return False
         End Try
     End Function
