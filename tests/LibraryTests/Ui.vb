@@ -1,7 +1,10 @@
 ''' <summary>Drives the library's dialogs on Xvfb and runs jobs as the caller program does.</summary>
 Public Module Ui
-    ''' <summary>When the first visible form of type T is up (checked each time the UI goes idle), hands it to act once.</summary>
-    Public Sub OnDialog(Of T As Form)(act As Action(Of T))
+    ''' <summary>
+    ''' When the first visible form of type T is up (checked each time the UI goes idle), hands it to act once.
+    ''' Returns the Idle handler, for a caller that removes it when no such form came.
+    ''' </summary>
+    Public Function OnDialog(Of T As Form)(act As Action(Of T)) As EventHandler
         Dim h As EventHandler = Nothing
         h = Sub(s, e)
                 Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
@@ -11,21 +14,16 @@ Public Module Ui
                 act(f)
             End Sub
         AddHandler Application.Idle, h
-    End Sub
+        Return h
+    End Function
 
     ''' <summary>Runs job, answering a FormC901/C902/C903 it shows with OK; returns that box's message (Nothing when none).</summary>
     Public Function AnswerMessage(Of T As Form)(job As Action) As String
         Dim text As String = Nothing
-        Dim h As EventHandler = Nothing
-        h = Sub(s, e)
-                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
-                If f Is Nothing Then Return
-                RemoveHandler Application.Idle, h
-                Application.DoEvents()
-                text = Find(f, "lblMessage").Text
-                Click(f, "btnOK")
-            End Sub
-        AddHandler Application.Idle, h
+        Dim h = OnDialog(Of T)(Sub(f)
+                                   text = Find(f, "lblMessage").Text
+                                   Click(f, "btnOK")
+                               End Sub)
         Try
             job()
         Finally

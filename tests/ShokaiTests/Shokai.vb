@@ -1,30 +1,11 @@
 Imports System.Threading
 
-''' <summary>Test vehicles in the local MariaDB, and a driver that runs inquiry jobs with their dialogs on Xvfb.</summary>
+''' <summary>Test vehicles in the local MariaDB (through TestDb of LibraryTests), and a driver that runs inquiry jobs with their dialogs on Xvfb.</summary>
 Public Module Shokai
-    Public ReadOnly ConnectionString As String =
-        If(Environment.GetEnvironmentVariable("NAVI_DB"),
-           "Server=/tmp/navi-db/mysqld.sock;Protocol=Unix;Database=navi;User ID=navi;Password=navi;CharSet=utf8mb4")
     Public Const Office As String = "99001"
 
     ''' <summary>Messages of the FormC90x boxes closed by the last Run.</summary>
     Public Messages As New List(Of String)
-
-    Public Sub Exec(ParamArray sqls As String())
-        Dim dba As New DBAccess(ConnectionString)
-        dba.Open()
-        Try
-            For Each statement In sqls
-                dba.ExecCUD(statement)
-            Next
-        Finally
-            dba.Close()
-        End Try
-    End Sub
-
-    Public Function Query(statement As String) As DataTable
-        Return New DBAccess(ConnectionString).ExecRTbl(statement)
-    End Function
 
     ''' <summary>
     ''' A vehicle of the office with two judged review rounds (× then ○) and one unjudged, side-slip and PM/DS
