@@ -1,4 +1,4 @@
-﻿Imports GrapeCity.ActiveReports.Document
+Imports GrapeCity.ActiveReports.Document
 
 Partial Public Class ER130
     Inherits BaseForm
