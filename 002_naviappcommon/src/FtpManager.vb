@@ -241,7 +241,7 @@ Public Class FtpManager
                 Return
             End If
             ' KeepAlive False makes FtpWebRequest close the control connection after this request
-            ' instead of keeping it for reuse. The NLST listing itself is not used.
+            ' instead of keeping it for reuse. The NLST listing is read but not used.
             Dim oFtpRequest As FtpWebRequest = Me.createFtpRequest(m_currentUri, False)
             oFtpResponse = Me.getFtpResponse(oFtpRequest)
             oFtpResponse.Close()
@@ -581,6 +581,9 @@ Public Class FtpManager
             ' GetResponse instead of returning a response, which is why ChangeRemoteDirectory
             ' catches WebException.
             responseCont = request.GetResponse()
+            ' A listing is read to its end before the close below: closed unread, the server reports
+            ' the transfer as aborted (426) and the caller's status check fails.
+            If request.Method = WebRequestMethods.Ftp.ListDirectory Then responseCont.GetResponseStream().CopyTo(Stream.Null)
             If Not (TypeOf responseCont Is FtpWebResponse) Then
                 Throw New InvalidCastException("Cannot cast.")
             Else

@@ -72,4 +72,17 @@ Public Class LogTests
             Assert.Contains("held", ex.Message)
         End Using
     End Sub
+
+    ''' <summary>A folder whose listing is larger than the socket buffers: the NLST of Disconnect must be complete (226), not aborted (426).</summary>
+    <Fact>
+    Public Sub DisconnectFromAFolderWithALongListingEndsTheSession()
+        Dim dir = FtpRoot & "navi-long"
+        Directory.CreateDirectory(dir)
+        For i = 1 To 3000 : IO.File.WriteAllText(dir & "/T01_M01_AB_" & i & ".txt", "") : Next
+        Dim ftp As New FtpManager("127.0.0.1:2121", "navi", "navi", 10000, True)
+        ftp.Connect()
+        ftp.ChangeRemoteDirectory("navi-long")
+        ftp.Disconnect()
+        Assert.Null(ftp.CurrentUri)
+    End Sub
 End Class

@@ -117,17 +117,12 @@ Public Class ReviewHistoryTests
         TestDb.Exec("DELETE FROM M_FUTEKIGO WHERE TYPE_CODE = 28 AND LIST_LEVEL = 2",
                     "INSERT INTO M_FUTEKIGO (TYPE_CODE, LIST_LEVEL, PARENT_ID, NAIYO_GROUP, LIST_ID, LIST_TEXT) VALUES (28, 2, 102, 90, 1, '他項目')")
         Try
-            Assert.Equal("ブレーキ－制動力－不足－", AsCaller(AddressOf ReadFutekigoText))
+            Dim henshu = Activator.CreateInstance(GetType(DBAccess).Assembly.GetType("navi_app.common.clsHoanHenshu"), True)
+            Assert.Equal("ブレーキ－制動力－不足－", henshu.GetType().GetMethod("getFutekigoText", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+                         Invoke(henshu, {New DBAccess(TestDb.ConnectionString), "90102001001"}))
         Finally
             TestDb.Exec("DELETE FROM M_FUTEKIGO WHERE TYPE_CODE = 28 AND LIST_LEVEL = 2")
         End Try
-    End Sub
-
-    Private Shared Sub ReadFutekigoText()
-        Dim henshu = Activator.CreateInstance(GetType(DBAccess).Assembly.GetType("navi_app.common.clsHoanHenshu"), True)
-        Dim text = henshu.GetType().GetMethod("getFutekigoText", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
-                   Invoke(henshu, {New DBAccess(TestDb.ConnectionString), "90102001001"})
-        AppDomain.CurrentDomain.SetData("out", text)
     End Sub
 
     <Fact>

@@ -70,9 +70,6 @@ Public Module Shokai
         Dim failure As Exception = Nothing
         Dim taken As New HashSet(Of Form)
         Messages.Clear()
-        ' clsHoanHenshu reads VenusSetting.xml beside the entry program, which is the test runner here.
-        Dim setting = Path.Combine(Application.StartupPath, "VenusSetting.xml")
-        If Not IO.File.Exists(setting) Then IO.File.Copy(Path.Combine(LibDir, "VenusSetting.xml"), setting)
         Dim t As New Thread(
             Sub()
                 Dim timer As New Windows.Forms.Timer With {.Interval = 200}
