@@ -831,7 +831,8 @@ Public Class FormC500
                         .Item(0, i).Style.BackColor = Color.FromName("Silver")
                         .Item(0, i).Style.SelectionBackColor = Color.FromName("Silver")
                     Next
-                    CType(dgvSender(0, e.RowIndex), DataGridViewButtonCell).FlatStyle = FlatStyle.Popup
+                    ' Flat, not Popup: Mono's button cell refuses Popup; the gold back colour marks the row.
+                    CType(dgvSender(0, e.RowIndex), DataGridViewButtonCell).FlatStyle = FlatStyle.Flat
                     .Item(0, e.RowIndex).Style.BackColor = Color.Gold
                     .Item(0, e.RowIndex).Style.SelectionBackColor = Color.Gold
 
@@ -934,10 +935,12 @@ Public Class FormC500
                             Case 5
                                 pnlKashikosen.Visible = True
                                 lblGaikan5Cell4.Text = .Item(1, e.RowIndex).Value.ToString
-                                ' All three transmittance readings are shown as percentages.
+                                ' All three transmittance readings are shown as percentages. Val2
+                                ' stands beside 右 and Val3 beside 左, so they take the right
+                                ' (cell 9) and left (cell 8) readings.
                                 lblGaikan5Val1.Text = .Item(7, e.RowIndex).Value.ToString & cstPASENTO
-                                lblGaikan5Val2.Text = .Item(8, e.RowIndex).Value.ToString & cstPASENTO
-                                lblGaikan5Val3.Text = .Item(9, e.RowIndex).Value.ToString & cstPASENTO
+                                lblGaikan5Val2.Text = .Item(9, e.RowIndex).Value.ToString & cstPASENTO
+                                lblGaikan5Val3.Text = .Item(8, e.RowIndex).Value.ToString & cstPASENTO
                             Case 6
                                 pnlJWLMark.Visible = True
                                 strGaikan7 = String.Empty

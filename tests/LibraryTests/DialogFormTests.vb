@@ -13,6 +13,9 @@ Public Class DialogFormTests
     <Fact>
     Public Sub CheckListReadsTheChecksAndShowsTheDetailOfARow()
         TestDb.Exec("DELETE FROM T_CHECK_SAITEICHIJOKO WHERE SHAKEN_ID = 95001", "DELETE FROM T_CHECK_KINSO WHERE SHAKEN_ID = 95001",
+                    "DELETE FROM T_CHECK_KASHIKOSEN WHERE SHAKEN_ID = 95001",
+                    "INSERT INTO T_CHECK_KASHIKOSEN (JIMUSHO_CODE, SHAKEN_ID, PAY_COUNT, OPTION_NO, IS_YUKO, ENTRY_SHOKUIN_ID, ENTRY_DATE, FRONT_SIDE, LEFT_SIDE, RIGHT_SIDE) " &
+                    "VALUES ('001', 95001, 1, 1, '1', 'PW0001', TO_DATE('2026/12/15 11:00:00', 'YYYY/MM/DD HH24:MI:SS'), 71, 72, 73)",
                     "INSERT INTO T_CHECK_SAITEICHIJOKO (JIMUSHO_CODE, SHAKEN_ID, PAY_COUNT, OPTION_NO, IS_YUKO, ENTRY_SHOKUIN_ID, ENTRY_DATE, MEASURE_VALUE) " &
                     "VALUES ('001', 95001, 1, 1, '1', 'PW0001', TO_DATE('2026/12/15 09:00:00', 'YYYY/MM/DD HH24:MI:SS'), 12)",
                     "INSERT INTO T_CHECK_KINSO (JIMUSHO_CODE, SHAKEN_ID, PAY_COUNT, OPTION_NO, IS_YUKO, ENTRY_SHOKUIN_ID, ENTRY_DATE, MEASURE_VALUE1, MEASURE_VALUE2, AVERAGE_VALUE, REV_COUNT) " &
@@ -20,20 +23,24 @@ Public Class DialogFormTests
         Dim f As New FormC500(New DBAccess(TestDb.ConnectionString), "H500：確認項目一覧")
         f.JiMuSyoCode = "001" : f.ShaKenID = "95001" : f.PayCount = "1" : f.OptionNo = "1"
         Dim rows As New List(Of String)
-        Dim detail = -1
+        Dim panel As String = Nothing
         OnDialog(Of FormC500)(Sub(c500)
                                   Dim grid = DirectCast(Find(c500, "dgvList"), DataGridView)
                                   For Each r As DataGridViewRow In grid.Rows
                                       rows.Add(r.Cells("txtKoumokuName").Value.ToString() & "/" & r.Cells("txtTourokuDate").Value.ToString())
                                   Next
-                                  detail = grid.Columns("btnSyousaiHyouji").Index
+                                  ' A click on 詳細 of the first row (可視光線透過率): the cell becomes current, then CellClick.
+                                  grid.CurrentCell = grid("btnSyousaiHyouji", 0)
+                                  panel = AnswerMessage(Of FormC901)(Sub() GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).
+                                      Invoke(grid, {New DataGridViewCellEventArgs(grid.Columns("btnSyousaiHyouji").Index, 0)})) & "|"
+                                  panel &= String.Join("|", c500.Controls.OfType(Of GroupBox)().Where(Function(p) p.Visible).Select(Function(p) p.Name)) & "|" &
+                                          String.Join("|", {"lblGaikan5Cell4", "lblGaikan5Val1", "lblGaikan5Cell5", "lblGaikan5Val2", "lblGaikan5Cell6", "lblGaikan5Val3"}.Select(Function(n) Find(c500, n).Text))
                                   Click(c500, "btnBack")
                               End Sub)
         Assert.Equal(DialogResult.OK, f.ShowDialog())
-        Assert.Equal({"近接排気騒音/2026/12/15 10:00:00", "最低地上高/2026/12/15 09:00:00"}, rows)
-        ' 詳細 is the column the cell-click handler serves (index 0). Its detail panel cannot be opened under
-        ' Mono, whose DataGridViewButtonCell refuses the FlatStyle.Popup the handler sets.
-        Assert.Equal(0, detail)
+        Assert.Equal({"可視光線透過率/2026/12/15 11:00:00", "近接排気騒音/2026/12/15 10:00:00", "最低地上高/2026/12/15 09:00:00"}, rows)
+        ' No error box; its panel alone, with the front reading, the right one beside 右 and the left one beside 左.
+        Assert.Equal("|pnlKashikosen|可視光線透過率|71 %|右|73 %|左|72 %", panel)
 
         Dim given = New DataTable()
         For Each c In "Gaikanmei,EntryDate,EntryShokuninmei,KakuninDate,KakuninShokuninmei,GaikanShubetsuCode,Hyojichi1,Hyojichi2,Hyojichi3,Hyojichi4,Hyojichi5,Hyojichi6".Split(","c)
