@@ -116,13 +116,6 @@ Public Module Shokai
         Return MessageFileManager.GetMessage(id, Nothing)
     End Function
 
-    ''' <summary>Folder of the library DLL (VenusSetting.xml, message.xml).</summary>
-    Public ReadOnly Property LibDir As String
-        Get
-            Return Path.GetDirectoryName(New Uri(GetType(DBAccess).Assembly.CodeBase).LocalPath)
-        End Get
-    End Property
-
     ''' <summary>ResultData of the library's VenusSetting.xml.</summary>
     Public Function ResultData() As String
         Dim cfg As New ConfigFileManager
