@@ -160,7 +160,7 @@ Public Class ER110
 
                     ' Code page 932 is Shift-JIS. A file removed after listing is skipped, but
                     ' other IO errors abort startup.
-                    Dim file As New System.IO.StreamReader(FilePath, System.Text.Encoding.GetEncoding(932))
+                    Using file As New System.IO.StreamReader(FilePath, System.Text.Encoding.GetEncoding(932))
                     ' The whole file is one record, and line breaks do not separate fields.
                     Dim StrAry() As String = CType(file.ReadToEnd, String).Split(ControlChars.Tab)
                     Dim ColumnCount As Integer = StrAry.Length
@@ -178,6 +178,7 @@ Public Class ER110
 
                     file.Close()
                     file.Dispose()
+                    End Using
 
                 Catch ex As System.IO.FileNotFoundException
                 End Try
