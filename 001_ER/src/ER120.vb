@@ -131,7 +131,7 @@ Public Class ER120
             End If
 
         Catch ex As Exception
-            Throw ex
+            clsCommon.DispSystemErrorMessage(ex)
         Finally
             If Not dvTemp Is Nothing Then
                 dvTemp.Dispose()
