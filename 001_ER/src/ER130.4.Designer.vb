@@ -896,7 +896,7 @@ Partial Class ER130
         Me.lblShubetsu.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lblShubetsu.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblShubetsu.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.lblShubetsu.Location = New System.Drawing.Point(65, Me.nenryoShuruiByteValue)
+        Me.lblShubetsu.Location = New System.Drawing.Point(65, 22)
         Me.lblShubetsu.Margin = New System.Windows.Forms.Padding(3)
         Me.lblShubetsu.Name = "lblShubetsu"
         Me.lblShubetsu.Size = New System.Drawing.Size(111, 23)
