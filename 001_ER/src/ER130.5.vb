@@ -333,9 +333,9 @@ Partial Public Class ER130
 
                 setEnableControlForKodoka(txtKyoyogendoRF, False)    '共用限度(RF)
 
-                setEnableControlForKodoka(cmbTireSizeRR, False)    'タイヤサイズ(後RR軸)
-                setEnableControlForKodoka(txtLoadIndexRR, False)    '荷重記号(後RR軸)
-                setEnableControlForKodoka(txtSpeedMarkRR, False)    '速度記号(後RR軸)
+                setEnableControlForKodoka(cmbTireSizeRF, False)    'タイヤサイズ(後RF軸)
+                setEnableControlForKodoka(txtLoadIndexRF, False)    '荷重記号(後RF軸)
+                setEnableControlForKodoka(txtSpeedMarkRF, False)    '速度記号(後RF軸)
                 setEnableControlForKodoka(txtTireSuishoRF, False)    'タイヤ空気圧(後RF軸)
             ElseIf kojikuStr.Equals("2") Then
                 '【前二軸式】
