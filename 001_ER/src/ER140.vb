@@ -161,7 +161,9 @@ Public Class ER140
             End If
 
         Catch ex As Exception
-            Throw ex
+            'エラーメッセージ
+            clsCommon.DispSystemErrorMessage(ex)
+            Call BindVechileTable()
         Finally
 
             If view IsNot Nothing Then
@@ -470,7 +472,7 @@ Public Class ER140
         Dim fis As FileInfo()
         Dim fi As FileInfo
         Dim strPath As String
-        Dim sr As StreamReader
+        Dim sr As StreamReader = Nothing
         Dim aryText As String()
         Dim iCount As Integer
         Dim iCol As Integer = 0
@@ -517,6 +519,10 @@ Public Class ER140
                     sr.Dispose()
 
                 Catch ex As System.IO.FileNotFoundException
+                Finally
+                    If sr IsNot Nothing Then
+                        sr.Dispose()
+                    End If
                 End Try
 
             Next
