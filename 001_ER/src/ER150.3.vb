@@ -246,7 +246,6 @@ Partial Public Class ER150
             rangeFromNum = Decimal.Parse(rangeFrom2(tagNum))
         End If
         '上限
-        rangeToNum = Decimal.Parse(rangeTo2(tagNum))
         If Not String.IsNullOrEmpty(rangeTo2(tagNum)) Then
             rangeToNum = Decimal.Parse(rangeTo2(tagNum))
         End If
