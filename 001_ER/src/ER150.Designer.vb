@@ -799,7 +799,7 @@ Partial Class ER150
         Me.cmbKatashiki2.MaxLength = 1
         Me.cmbKatashiki2.Name = "cmbKatashiki2"
         Me.cmbKatashiki2.Size = New System.Drawing.Size(75, 24)
-        Me.cmbKatashiki2.TabIndex = serialByteValue
+        Me.cmbKatashiki2.TabIndex = 15
         Me.cmbKatashiki2.Tag = "6"
         '
         'lblShadaiNoCd
