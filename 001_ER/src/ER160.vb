@@ -269,7 +269,7 @@ Public Class ER160
                         If String.IsNullOrEmpty(InitPreEntryMaster.GetCdByValue1(InitPreEntryMasterKbn.ShokkenDakoku, strFirst)) Then
                             Return False
                         End If
-                        If strTarget.Substring(strTarget.Length - 1) <> strFirst Then
+                        If strTarget.Length < 2 OrElse strTarget.Substring(strTarget.Length - 1) <> strFirst Then
                             Return False
                         End If
                         strTarget = strTarget.Substring(1, strTarget.Length - 2)
