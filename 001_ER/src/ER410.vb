@@ -70,7 +70,7 @@ Public Class ER410
                 Loop
             End Using
             'データが最後カンマで終わった場合カンマごとにsplitするので空文字列を設定
-            If lines(lines.Count - 1).EndsWith(",") Then
+            If lines.Count > 0 AndAlso lines(lines.Count - 1).EndsWith(",") Then
                 lines.Add(String.Empty)
             End If
             '項目数確認

@@ -305,7 +305,9 @@ Public Class ER130Tests
         bad(32) = "60" : bad(33) = "39.5" : bad(34) = "1" : bad(35) = "0"
         Dim csv As String = WriteImport("bad.csv", bad)
         Dim txt As String = WriteImport("plain.txt", goodImport)
-        For Each old As String In Directory.GetFiles(Path.GetDirectoryName(csv), "bad_*.log")
+        Dim empty As String = Path.Combine(Path.GetDirectoryName(csv), "empty.csv")
+        IO.File.WriteAllText(empty, "")
+        For Each old As String In Directory.GetFiles(Path.GetDirectoryName(csv), "*_*.log")
             IO.File.Delete(old)
         Next
         Dim name As String = Nothing
@@ -313,6 +315,8 @@ Public Class ER130Tests
                                 FileToChoose = csv
                                 Press(f, "btnCsv")
                                 FileToChoose = txt
+                                Press(f, "btnCsv")
+                                FileToChoose = empty
                                 Press(f, "btnCsv")
                                 name = Ctl(f, "txtName").Text
                                 Press(f, "btnBack")
@@ -322,7 +326,9 @@ Public Class ER130Tests
         Assert.Equal("", name)
         Dim log As String = Directory.GetFiles(Path.GetDirectoryName(csv), "bad_*.log").Single()
         Assert.Matches("bad_\d{14}\.log$", log)
-        Assert.Equal({Msg("E601D", log), Msg("E602D", txt)}, Shown)
+        Dim emptyLog As String = Directory.GetFiles(Path.GetDirectoryName(csv), "empty_*.log").Single()
+        Assert.Equal({Msg("E601D", log), Msg("E602D", txt), Msg("E601D", emptyLog)}, Shown)
+        Assert.StartsWith(Msg("W601L", "0"), IO.File.ReadAllText(emptyLog, Encoding.GetEncoding(932)))
         Dim text As String = IO.File.ReadAllText(log, Encoding.GetEncoding(932))
         Assert.StartsWith(Msg("W602L"), text)
         For Each part As String In {clsCommon.ErrStrConcat("7", "車名コード", Msg("W604L"), "123"), clsCommon.ErrStrConcat("10", "車台番号", Msg("W116D", "車台番号"), "12A"),
