@@ -34,14 +34,14 @@ Public Class QRCodeManager
                 If intCount = 1 Then
 
                     ' コントロール数が1つの場合
-                    If lstPic.Count > 1 AndAlso lstPic(1).Image Is Nothing Then
-                        ' The second control got no image, so the first control is rebuilt as an
-                        ' unlinked symbol carrying the whole text on its own.
+                    If lstPic.Count = 1 OrElse lstPic(1).Image Is Nothing Then
+                        ' The list holds one control, or the second control got no image, so the
+                        ' first control is built as an unlinked symbol carrying the whole text on
+                        ' its own.
                         lstPic(0).Image = Me.mkQrCd(pstrText, pintVersion, 0)
                     Else
-                        ' Reached when the second control has an image, and also when the list
-                        ' holds only one control. In both cases the first symbol is built linked,
-                        ' with link number 0.
+                        ' Reached when the second control has an image. The first symbol is then
+                        ' built linked, with link number 0.
                         lstPic(0).Image = Me.mkQrCd(pstrText, pintVersion, 1)
                     End If
                     ' QRコード連結する場合
