@@ -86,10 +86,9 @@ Public Class clsCommon
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Shared Function pageNoGet(ByVal tabIndex As Integer) As Integer
-        ' tabIndex / 100 is a Double division, and Convert.ToInt32 rounds to nearest with halves
-        ' to even rather than truncating: 49 gives page 1, 120 gives 2, and both 150 and 250 give
-        ' 3.
-        Return Convert.ToInt32(tabIndex / 100) + 1
+        ' tabIndex \ 100 is an integer division that truncates: 49 gives page 1, 120 and 150 give
+        ' 2, and 250 gives 3.
+        Return tabIndex \ 100 + 1
     End Function
 
     ''' <summary>
