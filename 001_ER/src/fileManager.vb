@@ -11,7 +11,7 @@ Public Class FileManager
         ' swallowed and gives False.
         Try
             'テンプレファイル名
-            fName = fileTitle & ".pdf"
+            fName = fileTitle & ".xlsx"
             'ファイルコピー
             System.IO.File.Copy(My.Settings.ExcelTemplateFolder & "\" & fName, filePath, True)
             conflict = True
