@@ -205,11 +205,16 @@ Public Class DBAccess
 
             Dim ds As DataSet
             ocm = New OracleCommand(strSql, m_ocConn)
-            oda = New OracleDataAdapter(ocm)
-            ds = New DataSet
-            ' A query with no rows still fills one empty table, so callers get Tables(0) with zero
-            ' rows rather than Nothing.
-            oda.Fill(ds)
+            Try
+                oda = New OracleDataAdapter(ocm)
+                ds = New DataSet
+                ' A query with no rows still fills one empty table, so callers get Tables(0) with zero
+                ' rows rather than Nothing.
+                oda.Fill(ds)
+            Finally
+                If oda IsNot Nothing Then oda.Dispose()
+                ocm.Dispose()
+            End Try
 
             log4.Info("終了")
             Return ds
