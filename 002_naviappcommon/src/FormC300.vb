@@ -586,6 +586,8 @@ Public Class FormC300
             log4.Fatal("エクセプション", ex)
             'フォームを閉じて終了
             Me.DialogResult = DialogResult.Cancel
+        Finally
+            objDBAccess.Close()
         End Try
 
     End Sub
