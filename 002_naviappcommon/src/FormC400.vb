@@ -454,7 +454,7 @@ Public Class FormC400
                 ' therefore acted on in the wait that follows the next DoEvents.
                 Application.DoEvents()
 
-                While Microsoft.VisualBasic.Timer < ltmStart
+                While Microsoft.VisualBasic.Timer < ltmStart AndAlso Microsoft.VisualBasic.Timer >= ltmSecond
                     ' The flag is checked only inside the wait, never after a query, so a cancel
                     ' can take up to one cycle to close the dialog.
                     If m_bolCancelFlag = True Then
