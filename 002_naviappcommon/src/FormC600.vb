@@ -189,7 +189,7 @@ Public Class FormC600
                 For Each objDataRow As DataRow In m_dtDakokuCode.Rows
                     '国インデックス取得
                     If objDataRow("AREA_ID").ToString.Equals("0") Then
-                        If Not objDataRow("DAKOKUMOJI") Is Nothing Then
+                        If Not objDataRow("DAKOKUMOJI") Is Nothing AndAlso Not IsDBNull(objDataRow("DAKOKUMOJI")) Then
                             chkKuniSelect.Tag = objDataRow("DAKOKUMOJI").ToString
                         End If
 
