@@ -245,12 +245,13 @@ Public NotInheritable Class FormC901
                 Throw New ArgumentNullException
             End If
 
-            Dim dlg As New FormC901(strFormTitle, strDispTitle, strMessageCode, strRep, IsShowCode, IsFontRed)
+            Using dlg As New FormC901(strFormTitle, strDispTitle, strMessageCode, strRep, IsShowCode, IsFontRed)
 
-            log4.Info("終了")
-            ' ShowDialog blocks until the box closes, so the end log above is written before the
-            ' box appears.
-            Return dlg.ShowDialog()
+                log4.Info("終了")
+                ' ShowDialog blocks until the box closes, so the end log above is written before the
+                ' box appears.
+                Return dlg.ShowDialog()
+            End Using
 
         Catch ex As Exception
             log4.Fatal("エクセプション", ex)
