@@ -227,12 +227,13 @@ Public NotInheritable Class FormC902
 
             ' The arguments are stored by the constructor and applied only in Load, when the
             ' dialog is shown.
-            Dim cls As New FormC902(strFormTitle, strDispTitle, strMessageCode, strRep, IsShowCode, IsFontRed)
+            Using cls As New FormC902(strFormTitle, strDispTitle, strMessageCode, strRep, IsShowCode, IsFontRed)
 
-            log4.Info("終了")
-            ' "終了" is logged before the dialog opens. ShowDialog returns OK from Confirm or Cancel
-            ' from Back.
-            Return cls.ShowDialog
+                log4.Info("終了")
+                ' "終了" is logged before the dialog opens. ShowDialog returns OK from Confirm or Cancel
+                ' from Back.
+                Return cls.ShowDialog
+            End Using
         Catch ex As Exception
             log4.Fatal("エクセプション", ex)
             Throw ex
