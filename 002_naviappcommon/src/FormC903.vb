@@ -69,10 +69,11 @@ Public NotInheritable Class FormC903
             End If
 
             ' インスタンス作成、ダイアログ表示
-            Dim frm As New FormC903(strFormTitle, strDispTitle, strMessageCode, strRep, IsShowCode, IsFontRed, intButtonType)
-            ' ShowDialog blocks until the form closes, and its result is returned. btnOK_Click
-            ' sets OK before closing.
-            Return frm.ShowDialog()
+            Using frm As New FormC903(strFormTitle, strDispTitle, strMessageCode, strRep, IsShowCode, IsFontRed, intButtonType)
+                ' ShowDialog blocks until the form closes, and its result is returned. btnOK_Click
+                ' sets OK before closing.
+                Return frm.ShowDialog()
+            End Using
 
         Catch ue As DBException
             log4.Fatal("エクセプション", ue)
