@@ -285,9 +285,10 @@ Public NotInheritable Class FormC904
             End If
 
 
-            Dim f As New FormC904(strFormTitle, strDispTitle, strMessageCode, strRep, IsShowCode, IsFontRed, intButtonType1, intButtonType2)
-            ' ShowDialog blocks until a button sets DialogResult and closes the form.
-            result = f.ShowDialog()
+            Using f As New FormC904(strFormTitle, strDispTitle, strMessageCode, strRep, IsShowCode, IsFontRed, intButtonType1, intButtonType2)
+                ' ShowDialog blocks until a button sets DialogResult and closes the form.
+                result = f.ShowDialog()
+            End Using
 
         Catch oExcept As DBException
             log4.Fatal("エクセプション", oExcept)
