@@ -161,10 +161,11 @@ Public NotInheritable Class FormC905
             End If
 
             ' The constructor repeats the null check above.
-            Dim frmView As New navi_app.common.FormC905(strFormTitle, strDispTitle, strMessageCode, strRep, IsShowCode, IsFontRed)
+            Using frmView As New navi_app.common.FormC905(strFormTitle, strDispTitle, strMessageCode, strRep, IsShowCode, IsFontRed)
 
-            ' Blocks until the form closes. The designer makes it TopMost and centred on screen.
-            Return frmView.ShowDialog()
+                ' Blocks until the form closes. The designer makes it TopMost and centred on screen.
+                Return frmView.ShowDialog()
+            End Using
 
         Catch dbex As DBException
             log4.Fatal("エクセプション", dbex)
