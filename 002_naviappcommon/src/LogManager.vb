@@ -167,9 +167,8 @@ Public MustInherit Class LogManager
             sendByFtp(dtJimurio.Rows(0)("FTP_HOST").ToString, dtJimurio.Rows(0)("FTP_USER").ToString, dtJimurio.Rows(0)("FTP_PASSWORD").ToString, logWorkFolderPath, ftpRemoteFolderPath, ftpTimeout, ftpPassiveMode, dtJimurio.Rows(0)("JIMUSHO_CODE").ToString, dtJimurio.Rows(0)("MACHINE_ID").ToString)
 
 
-            ' Runs after the upload and copies without overwriting. If today's log is already in
-            ' the work folder, the copy fails silently and the older content stays. Today's logs
-            ' therefore reach the server only on a later call.
+            ' Runs after the upload and overwrites any earlier copy of today's log in the work
+            ' folder. Today's logs therefore reach the server only on a later call.
             copyLogFilesOfToday(logFolderPath, logWorkFolderPath)
 
 
@@ -501,15 +500,15 @@ Public MustInherit Class LogManager
             Dim fileName As String
             For Each srcFilePath As String In System.IO.Directory.GetFiles(srcFolderPath)
                 ' Errors are swallowed per file, so one locked file does not stop the rest. That
-                ' file is then silently missing from the destination. Every file is copied, not
-                ' only dated logs.
+                ' file is then silently missing from the destination. Every file not already in
+                ' the destination is copied, not only dated logs.
                 Try
                     'Get file name.
                     fileName = System.IO.Path.GetFileName(srcFilePath)
                     'Copy file.
                     File.Copy(srcFilePath, _
                               Path.Combine(dstFolderPath, fileName), _
-                              True)
+                              False)
                 Catch ex As Exception
                     'Do nothing.
                 End Try
@@ -564,7 +563,7 @@ Public MustInherit Class LogManager
                     'ファイル名よりDateを取得します。
                     logDate = getDateFromLogName(logFilePath)
                     ''Copy file.
-                    If logDate.Date = DateTime.Today.Date Then File.Copy(logFilePath, Path.Combine(dstFolderPath, fullName), False)
+                    If logDate.Date = DateTime.Today.Date Then File.Copy(logFilePath, Path.Combine(dstFolderPath, fullName), True)
 
                 Catch ex As Exception
                     'Do nothing.

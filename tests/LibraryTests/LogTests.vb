@@ -27,6 +27,10 @@ Public Class LogTests
         Assert.Equal("yesterday", IO.File.ReadAllText(FtpRoot & "navi-lt/T01_M01_" & yday))
         Assert.Equal({todays, "notes.txt"}, Directory.GetFiles(work).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(n) n))
         Assert.True(IO.File.Exists(Path.Combine(log, yday)))
+        ' A second send the same day keeps the lines written to today's log since the first.
+        IO.File.WriteAllText(Path.Combine(log, todays), "today and later")
+        AsCaller(AddressOf SendLogs)
+        Assert.Equal("today and later", IO.File.ReadAllText(Path.Combine(log, todays)))
     End Sub
 
     Private Shared Sub SendLogs()
