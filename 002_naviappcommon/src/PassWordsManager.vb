@@ -366,6 +366,7 @@ Public Class PassWordsManager
             sbResult.Append(dtbParam.Rows(0)(5))
             sbResult.Append(dtbParam.Rows(0)(2))
             sbResult.Append(dtbParam.Rows(0)(8))
+            If lngVolume > 11 Then sbResult.Append(strPlainText.Substring(12))
 
 
         Catch ex As Exception
@@ -447,6 +448,7 @@ Public Class PassWordsManager
             sbResult.Append(dtbParam.Rows(0)(8))
             sbResult.Append(dtbParam.Rows(0)(4))
             sbResult.Append(dtbParam.Rows(0)(0))
+            If lngVolume > 11 Then sbResult.Append(strEncryptionText.Substring(12))
 
         Catch ex As Exception
             log4.Fatal("エクセプション", ex)

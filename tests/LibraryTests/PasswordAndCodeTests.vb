@@ -37,6 +37,11 @@ Public Class PasswordAndCodeTests
         Dim row = TestDb.Query("SELECT PASSWORD, PASSWORD_FRAG FROM M_SHOKUIN WHERE SHOKUIN_ID = 'PW0001'").Rows(0)
         Assert.Equal("new12345", m.Decryption(row("PASSWORD").ToString()))
         Assert.Equal("2", row("PASSWORD_FRAG").ToString())
+        m.OldPassword = "new12345" : m.NewPassword = "longpassword14" : m.CheckPassword = "longpassword14"
+        Assert.Equal(0L, m.PasswordChange())
+        Dim again = Manager("PW0001")
+        again.CheckShokuinID()
+        Assert.Equal("longpassword14", again.Password)
 
         Dim admin = Manager("PW0002")
         Assert.Equal(0L, admin.PasswordInit("PW0001", "20260101"))
