@@ -150,7 +150,7 @@ Public Class QRcodeManager
             Throw ex
         End Try
 
-        log4.Debug(Replace("戻り値={0}", "{0}", bufEncryptionText.ToString))
+        log4.Debug(Replace("戻り値={0}", "{0}", If(bolPasswordFlg, "********", bufEncryptionText.ToString)))
         log4.Info("終了")
 
         Return bufEncryptionText.ToString
@@ -175,7 +175,7 @@ Public Class QRcodeManager
         Try
 
             log4.Info("開始")
-            log4.Debug(Replace(Replace("パラメータ {0}={1}", "{0}", "intCode"), "{1}", intCode.ToString))
+            log4.Debug(Replace(Replace("パラメータ {0}={1}", "{0}", "intCode"), "{1}", "********"))
             log4.Debug(Replace(Replace("パラメータ {0}={1}", "{0}", "intCount"), "{1}", intCount.ToString))
             log4.Debug(Replace(Replace("パラメータ {0}={1}", "{0}", "intCodeKind"), "{1}", intCodeKind.ToString))
 
@@ -276,7 +276,7 @@ Public Class QRcodeManager
             Throw ex
         End Try
 
-        log4.Debug(Replace("戻り値={0}", "{0}", strBuf))
+        log4.Debug(Replace("戻り値={0}", "{0}", "********"))
         log4.Info("終了")
 
         Return strBuf
