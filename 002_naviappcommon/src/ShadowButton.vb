@@ -68,7 +68,6 @@ Public Class ShadowButton
         ' The rectangle is one pixel smaller than the client area so that lines drawn out to Width
         ' and Height stay visible. A 75x23 button draws out to x 74 and y 22.
         Dim drawRectangle As New Rectangle(0, 0, Me.ClientRectangle.Width - 1, Me.ClientRectangle.Height - 1)
-        Dim drawBrush As New Pen(Color.FromArgb(BackColor.ToArgb))
         Select Case (drawMouseState)
             Case MouseState.Leave, MouseState.Enter
                 ''//通常ボタンの場合 or マウスポインタがコントロール内に入った場合
