@@ -60,7 +60,6 @@ Public Class ShadowCheckBox
         ' The rectangle is one pixel smaller than the client area so that edges drawn at Width and
         ' Height stay visible.
         Dim drawRectangle As New Rectangle(0, 0, Me.ClientRectangle.Width - 1, Me.ClientRectangle.Height - 1)
-        Dim drawBrush As New Pen(Color.FromArgb(BackColor.ToArgb))
         ' Unchecked paints raised and checked paints sunken. The mouse state plays no part.
         Select Case Me.Checked
             Case False
