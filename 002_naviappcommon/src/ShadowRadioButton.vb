@@ -58,8 +58,6 @@ Public Class ShadowRadioButton
         ' client area.
         drawRect = New Rectangle(0, 0, Me.ClientRectangle.Width - 1, Me.ClientRectangle.Height - 1)
 
-        Dim borderColor As New Pen(Color.FromArgb(BackColor.ToArgb))
-
         Select Case Me.Checked
             Case True
                 '◆どーしてもIncなSelectCaseから抜けられないので
