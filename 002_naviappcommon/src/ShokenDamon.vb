@@ -57,6 +57,8 @@ Public NotInheritable Class ShokenDamon
             Return ret
 
         Catch e As Exception
+            log4.Fatal("エクセプション", e)
+            Throw
         Finally
             ' A form shown with ShowDialog is not disposed when it closes, so it is released
             ' here.
