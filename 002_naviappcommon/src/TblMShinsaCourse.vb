@@ -360,6 +360,7 @@ Public Class TblMShinsaCourse
       m_lngIs_watch = -99999999
       m_lngShinsa_jun_hare = -99999999
       m_lngShinsa_jun_ame = -99999999
+      m_strCourse_name_3d = String.Empty
       m_datCreate_date = Date.MinValue
       m_datLastupdate = Date.MinValue
 
@@ -399,6 +400,7 @@ Public Class TblMShinsaCourse
       m_lngIs_watch = OracleHelper.ReplaceNullValueAsLong(drRow("IS_WATCH"))
       m_lngShinsa_jun_hare = OracleHelper.ReplaceNullValueAsLong(drRow("SHINSA_JUN_HARE"))
       m_lngShinsa_jun_ame = OracleHelper.ReplaceNullValueAsLong(drRow("SHINSA_JUN_AME"))
+      m_strCourse_name_3d = OracleHelper.ReplaceNullValueAsString(drRow("COURSE_NAME_3D"))
       m_datCreate_date = OracleHelper.ReplaceNullValueAsDateTime(drRow("CREATE_DATE"))
       m_datLastupdate = OracleHelper.ReplaceNullValueAsDateTime(drRow("LASTUPDATE"))
 
