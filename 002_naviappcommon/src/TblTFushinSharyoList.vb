@@ -305,7 +305,7 @@ Public Class TblTFushinSharyoList
                 buf.AppendLine("            FROM")
                 buf.AppendLine("                T_FUSHIN_SHARYO_LIST")
                 buf.AppendLine("            WHERE")
-                buf.AppendLine("                JIMUSHO_CODE <> " & Utility.AddSQuot(strJimushoCode))
+                buf.AppendLine("                (JIMUSHO_CODE IS NULL OR JIMUSHO_CODE <> " & Utility.AddSQuot(strJimushoCode) & ")")
                 buf.AppendLine("            GROUP BY")
                 buf.AppendLine("                  SHADAI_NO_DAKOKU_1")
                 buf.AppendLine("                , SHADAI_NO")
