@@ -461,6 +461,7 @@ Public NotInheritable Class Utility
             log4.Info("開始")
 
             'コンボボックスのアイテムをクリアする。
+            cboTarget.DataSource = Nothing
             cboTarget.Items.Clear()
 
             'データテーブルを初期化する。
@@ -518,6 +519,7 @@ Public NotInheritable Class Utility
             log4.Debug("パラメータ {0}={1}".Replace("{0}", "bolBrankLine").Replace("{1}", bolBrankLine.ToString))
 
             'コンボボックスのアイテムをクリアする。
+            cboTarget.DataSource = Nothing
             cboTarget.Items.Clear()
 
             ' This overload opens its own connection and closes it in Finally, even when the query
@@ -576,6 +578,7 @@ Public NotInheritable Class Utility
             log4.Debug("パラメータ {0}={1}".Replace("{0}", "bolBrankLine").Replace("{1}", bolBrankLine.ToString))
 
             'コンボボックスのアイテムをクリアする。
+            cboTarget.DataSource = Nothing
             cboTarget.Items.Clear()
 
             'グループ情報から表示対象となる
