@@ -70,6 +70,7 @@ Friend Class frmShokenScan
 
             btnCancelOk.Text = "確定"
             btnCancelOk.BackColor = Color.LightCoral
+            btnCancelOk.Enabled = False
 
             If w_GroupId IsNot Nothing Then
 
@@ -106,7 +107,7 @@ Friend Class frmShokenScan
     End Sub
 
     ''' <summary>
-    ''' Confirm starts enabled, so pressing it at once returns OK with an empty list.
+    ''' Confirm starts disabled until a reason is chosen.
     ''' </summary>
     Private Sub frmBarcodeScan_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 
@@ -218,7 +219,15 @@ Friend Class frmShokenScan
 
         log4.Info("開始")
 
-        If 0 < txtRiyu.Text.Length Then
+        Dim chkFlg As Boolean = False
+        For i As Integer = 1 To intButtonCount
+            If DirectCast(pnlRiyu.Controls("chkRiyu_" & i), CheckBox).Checked Then
+                chkFlg = True
+                Exit For
+            End If
+        Next
+
+        If (chkRiyu_99.Checked And 0 < txtRiyu.Text.Length) Or chkFlg Then
             btnCancelOk.Enabled = True
         Else
             btnCancelOk.Enabled = False

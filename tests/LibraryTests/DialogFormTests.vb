@@ -158,7 +158,7 @@ Public Class DialogFormTests
                       If f Is Nothing Then Return
                       RemoveHandler Application.Idle, handler
                       Application.DoEvents()
-                      seen = f.Text & "|" & Find(f, "chkRiyu_1").Text & "," & Find(f, "chkRiyu_3").Text & "," & Find(f, "chkRiyu_4").Enabled
+                      seen = f.Text & "|" & Find(f, "chkRiyu_1").Text & "," & Find(f, "chkRiyu_3").Text & "," & Find(f, "chkRiyu_4").Enabled & "," & Find(f, "btnCancelOk").Enabled
                       Check(f, "chkRiyu_2").Checked = True
                       Check(f, "chkRiyu_99").Checked = True
                       Find(f, "txtRiyu").Text = "その他の理由"
@@ -168,7 +168,7 @@ Public Class DialogFormTests
         Dim msgs As String() = Nothing
         Assert.Equal(DialogResult.OK, ShokenDamon.Show(owner, "K350：職権訂正確認", msgs, dba))
         owner.Close()
-        Assert.Equal("K350：職権訂正確認|打刻の誤読,入力の誤り,False", seen)
+        Assert.Equal("K350：職権訂正確認|打刻の誤読,入力の誤り,False,False", seen)
         Assert.Equal({"書類の誤記", "その他の理由"}, msgs)
         Assert.Equal(DialogResult.None, ShokenDamon.Show(Nothing, "K350", msgs, dba))
     End Sub
