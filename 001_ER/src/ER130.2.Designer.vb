@@ -12,7 +12,7 @@ Partial Class ER130
         Me.txtNenryoTank4.Location = New System.Drawing.Point(394, 145)
         Me.txtNenryoTank4.MaxLength = 3
         Me.txtNenryoTank4.Name = "txtNenryoTank4"
-        Me.txtNenryoTank4.Size = New System.Drawing.Size(addressByteValue, 23)
+        Me.txtNenryoTank4.Size = New System.Drawing.Size(60, 23)
         Me.txtNenryoTank4.TabIndex = 115
         Me.txtNenryoTank4.Tag = "126"
         Me.txtNenryoTank4.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -24,7 +24,7 @@ Partial Class ER130
         Me.txtNenryoTank3.Location = New System.Drawing.Point(306, 145)
         Me.txtNenryoTank3.MaxLength = 3
         Me.txtNenryoTank3.Name = "txtNenryoTank3"
-        Me.txtNenryoTank3.Size = New System.Drawing.Size(addressByteValue, 23)
+        Me.txtNenryoTank3.Size = New System.Drawing.Size(60, 23)
         Me.txtNenryoTank3.TabIndex = 114
         Me.txtNenryoTank3.Tag = "125"
         Me.txtNenryoTank3.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -36,7 +36,7 @@ Partial Class ER130
         Me.txtNenryoTank2.Location = New System.Drawing.Point(218, 145)
         Me.txtNenryoTank2.MaxLength = 3
         Me.txtNenryoTank2.Name = "txtNenryoTank2"
-        Me.txtNenryoTank2.Size = New System.Drawing.Size(addressByteValue, 23)
+        Me.txtNenryoTank2.Size = New System.Drawing.Size(60, 23)
         Me.txtNenryoTank2.TabIndex = 113
         Me.txtNenryoTank2.Tag = "124"
         Me.txtNenryoTank2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -48,7 +48,7 @@ Partial Class ER130
         Me.txtNenryoTank1.Location = New System.Drawing.Point(130, 145)
         Me.txtNenryoTank1.MaxLength = 3
         Me.txtNenryoTank1.Name = "txtNenryoTank1"
-        Me.txtNenryoTank1.Size = New System.Drawing.Size(addressByteValue, 23)
+        Me.txtNenryoTank1.Size = New System.Drawing.Size(60, 23)
         Me.txtNenryoTank1.TabIndex = 112
         Me.txtNenryoTank1.Tag = "123"
         Me.txtNenryoTank1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -70,7 +70,7 @@ Partial Class ER130
         Me.txtNenryoTanksu.Location = New System.Drawing.Point(34, 146)
         Me.txtNenryoTanksu.MaxLength = 1
         Me.txtNenryoTanksu.Name = "txtNenryoTanksu"
-        Me.txtNenryoTanksu.Size = New System.Drawing.Size(addressByteValue, 23)
+        Me.txtNenryoTanksu.Size = New System.Drawing.Size(60, 23)
         Me.txtNenryoTanksu.TabIndex = 111
         Me.txtNenryoTanksu.Tag = "122"
         Me.txtNenryoTanksu.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -1149,7 +1149,7 @@ Partial Class ER130
         Me.TableLayoutPanel1.SetRowSpan(Me.TableLayoutPanel3, 2)
         Me.TableLayoutPanel3.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.TableLayoutPanel3.Size = New System.Drawing.Size(232, 59)
-        Me.TableLayoutPanel3.TabIndex = nenryoShuruiByteValue
+        Me.TableLayoutPanel3.TabIndex = 20
         '
         'Label14
         '
@@ -1320,7 +1320,7 @@ Partial Class ER130
         Me.txtCapacityF.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtCapacityF.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!)
         Me.txtCapacityF.ImeMode = System.Windows.Forms.ImeMode.Disable
-        Me.txtCapacityF.Location = New System.Drawing.Point(10, nenryoShuruiByteValue)
+        Me.txtCapacityF.Location = New System.Drawing.Point(10, 20)
         Me.txtCapacityF.MaxLength = 5
         Me.txtCapacityF.Name = "txtCapacityF"
         Me.txtCapacityF.Size = New System.Drawing.Size(80, 23)
@@ -1335,7 +1335,7 @@ Partial Class ER130
         Me.txtKCapacityF.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtKCapacityF.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!)
         Me.txtKCapacityF.ImeMode = System.Windows.Forms.ImeMode.Disable
-        Me.txtKCapacityF.Location = New System.Drawing.Point(118, nenryoShuruiByteValue)
+        Me.txtKCapacityF.Location = New System.Drawing.Point(118, 20)
         Me.txtKCapacityF.MaxLength = 5
         Me.txtKCapacityF.Name = "txtKCapacityF"
         Me.txtKCapacityF.Size = New System.Drawing.Size(80, 23)

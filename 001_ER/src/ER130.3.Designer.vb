@@ -50,7 +50,7 @@ Partial Class ER130
         Me.Panel3.Margin = New System.Windows.Forms.Padding(0)
         Me.Panel3.Name = "Panel3"
         Me.Panel3.Size = New System.Drawing.Size(238, 30)
-        Me.Panel3.TabIndex = nenryoShuruiByteValue
+        Me.Panel3.TabIndex = 20
         '
         'Label47
         '
@@ -140,7 +140,7 @@ Partial Class ER130
         Me.txtCapacityTotal.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtCapacityTotal.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!)
         Me.txtCapacityTotal.ImeMode = System.Windows.Forms.ImeMode.Disable
-        Me.txtCapacityTotal.Location = New System.Drawing.Point(11, nenryoShuruiByteValue)
+        Me.txtCapacityTotal.Location = New System.Drawing.Point(11, 20)
         Me.txtCapacityTotal.MaxLength = 4
         Me.txtCapacityTotal.Name = "txtCapacityTotal"
         Me.txtCapacityTotal.Size = New System.Drawing.Size(80, 23)
@@ -155,7 +155,7 @@ Partial Class ER130
         Me.txtKCapacityTotal.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtKCapacityTotal.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!)
         Me.txtKCapacityTotal.ImeMode = System.Windows.Forms.ImeMode.Disable
-        Me.txtKCapacityTotal.Location = New System.Drawing.Point(120, nenryoShuruiByteValue)
+        Me.txtKCapacityTotal.Location = New System.Drawing.Point(120, 20)
         Me.txtKCapacityTotal.MaxLength = 4
         Me.txtKCapacityTotal.Name = "txtKCapacityTotal"
         Me.txtKCapacityTotal.Size = New System.Drawing.Size(80, 23)
@@ -178,7 +178,7 @@ Partial Class ER130
         Me.TableLayoutPanel22.RowCount = 1
         Me.TableLayoutPanel22.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.TableLayoutPanel22.Size = New System.Drawing.Size(235, 31)
-        Me.TableLayoutPanel22.TabIndex = nenryoShuruiByteValue
+        Me.TableLayoutPanel22.TabIndex = 20
         '
         'Label4
         '
@@ -234,7 +234,7 @@ Partial Class ER130
         Me.Panel2.Margin = New System.Windows.Forms.Padding(0)
         Me.Panel2.Name = "Panel2"
         Me.Panel2.Size = New System.Drawing.Size(235, 30)
-        Me.Panel2.TabIndex = nenryoShuruiByteValue
+        Me.Panel2.TabIndex = 20
         '
         'Label43
         '
@@ -325,7 +325,7 @@ Partial Class ER130
         Me.txtCapacityR.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtCapacityR.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!)
         Me.txtCapacityR.ImeMode = System.Windows.Forms.ImeMode.Disable
-        Me.txtCapacityR.Location = New System.Drawing.Point(10, nenryoShuruiByteValue)
+        Me.txtCapacityR.Location = New System.Drawing.Point(10, 20)
         Me.txtCapacityR.MaxLength = 5
         Me.txtCapacityR.Name = "txtCapacityR"
         Me.txtCapacityR.Size = New System.Drawing.Size(80, 23)
@@ -340,7 +340,7 @@ Partial Class ER130
         Me.txtKCapacityR.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtKCapacityR.Font = New System.Drawing.Font("ＭＳ ゴシック", 12.0!)
         Me.txtKCapacityR.ImeMode = System.Windows.Forms.ImeMode.Disable
-        Me.txtKCapacityR.Location = New System.Drawing.Point(118, nenryoShuruiByteValue)
+        Me.txtKCapacityR.Location = New System.Drawing.Point(118, 20)
         Me.txtKCapacityR.MaxLength = 5
         Me.txtKCapacityR.Name = "txtKCapacityR"
         Me.txtKCapacityR.Size = New System.Drawing.Size(80, 23)
@@ -363,7 +363,7 @@ Partial Class ER130
         Me.TableLayoutPanel4.RowCount = 1
         Me.TableLayoutPanel4.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.TableLayoutPanel4.Size = New System.Drawing.Size(235, 31)
-        Me.TableLayoutPanel4.TabIndex = nenryoShuruiByteValue
+        Me.TableLayoutPanel4.TabIndex = 20
         '
         'Label3
         '
@@ -557,7 +557,7 @@ Partial Class ER130
         Me.Panel14.Margin = New System.Windows.Forms.Padding(0)
         Me.Panel14.Name = "Panel14"
         Me.Panel14.Size = New System.Drawing.Size(117, 36)
-        Me.Panel14.TabIndex = nenryoShuruiByteValue
+        Me.Panel14.TabIndex = 20
         '
         'lblTireFukaRR
         '
@@ -614,7 +614,7 @@ Partial Class ER130
         Me.TableLayoutPanel6.SetRowSpan(Me.TableLayoutPanel12, 2)
         Me.TableLayoutPanel12.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.TableLayoutPanel12.Size = New System.Drawing.Size(233, 61)
-        Me.TableLayoutPanel12.TabIndex = nenryoShuruiByteValue
+        Me.TableLayoutPanel12.TabIndex = 20
         '
         'Label54
         '
@@ -783,7 +783,7 @@ Partial Class ER130
         Me.TableLayoutPanel6.SetRowSpan(Me.TableLayoutPanel10, 2)
         Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.TableLayoutPanel10.Size = New System.Drawing.Size(233, 61)
-        Me.TableLayoutPanel10.TabIndex = nenryoShuruiByteValue
+        Me.TableLayoutPanel10.TabIndex = 20
         '
         'Label120
         '
@@ -806,7 +806,7 @@ Partial Class ER130
         Me.Panel9.Name = "Panel9"
         Me.TableLayoutPanel6.SetRowSpan(Me.Panel9, 2)
         Me.Panel9.Size = New System.Drawing.Size(233, 66)
-        Me.Panel9.TabIndex = nenryoShuruiByteValue
+        Me.Panel9.TabIndex = 20
         '
         'Label69
         '

@@ -201,10 +201,10 @@ Partial Public Class ER130
         ' The style was switched to DropDown just above so that Text can hold a name that is not
         ' one of the list items. The code "99" shows the imported name from column 21 as it is.
         ' Other codes are looked up in the fuel master.
-        If wkRow(nenryoShuruiByteValue).ToString.Equals("99") Then
+        If wkRow(20).ToString.Equals("99") Then
             cmbNenryoShurui.Text = wkRow(21).ToString
         Else
-            cmbNenryoShurui.Text = InitPreEntryMaster.GetValue1(InitPreEntryMasterKbn.NenryoShurui, wkRow(nenryoShuruiByteValue).ToString)
+            cmbNenryoShurui.Text = InitPreEntryMaster.GetValue1(InitPreEntryMasterKbn.NenryoShurui, wkRow(20).ToString)
         End If
 
         '前長
@@ -291,7 +291,7 @@ Partial Public Class ER130
         txtKCapacityTotal.Text = wkRow(59).ToString
 
         '最大積載量前
-        txtMaxLoadingF.Text = wkRow(addressByteValue).ToString
+        txtMaxLoadingF.Text = wkRow(60).ToString
         '最大積載量後
         txtMaxLoadingR.Text = wkRow(61).ToString
         '最大積載量計
@@ -476,7 +476,7 @@ Partial Public Class ER130
             '種別
             cmbShubetsu.SelectedValue = wkRow(19).ToString
             '用途
-            cmbYoto.SelectedValue = wkRow(nenryoShuruiByteValue).ToString
+            cmbYoto.SelectedValue = wkRow(20).ToString
             '車体形状コード
             txtShataiKeijoCd.Text = wkRow(21).ToString
             ' Same pattern as the vehicle name: "999" unlocks the field, and the saved name from
@@ -566,7 +566,7 @@ Partial Public Class ER130
             txtCarWeightRR.Text = wkRow(59).ToString
 
             '車両重量総合
-            txtCarWeightTotal.Text = wkRow(addressByteValue).ToString
+            txtCarWeightTotal.Text = wkRow(60).ToString
 
             '2補正適用前のF
             txtF2HoseiF.Text = wkRow(61).ToString

@@ -104,7 +104,7 @@ Partial Class ER130
         Me.TableLayoutPanel2.RowCount = 1
         Me.TableLayoutPanel2.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.TableLayoutPanel2.Size = New System.Drawing.Size(235, 32)
-        Me.TableLayoutPanel2.TabIndex = Me.nenryoShuruiByteValue
+        Me.TableLayoutPanel2.TabIndex = 20
         '
         'Label63
         '
@@ -255,7 +255,7 @@ Partial Class ER130
         Me.Panel13.Margin = New System.Windows.Forms.Padding(0)
         Me.Panel13.Name = "Panel13"
         Me.Panel13.Size = New System.Drawing.Size(117, 36)
-        Me.Panel13.TabIndex = Me.nenryoShuruiByteValue
+        Me.Panel13.TabIndex = 20
         '
         'lblTireFukaRF
         '
@@ -455,7 +455,7 @@ Partial Class ER130
         Me.Panel11.Margin = New System.Windows.Forms.Padding(0)
         Me.Panel11.Name = "Panel11"
         Me.Panel11.Size = New System.Drawing.Size(117, 36)
-        Me.Panel11.TabIndex = Me.nenryoShuruiByteValue
+        Me.Panel11.TabIndex = 20
         '
         'lblTireFukaFF
         '
@@ -490,7 +490,7 @@ Partial Class ER130
         Me.Panel12.Margin = New System.Windows.Forms.Padding(0)
         Me.Panel12.Name = "Panel12"
         Me.Panel12.Size = New System.Drawing.Size(117, 36)
-        Me.Panel12.TabIndex = Me.nenryoShuruiByteValue
+        Me.Panel12.TabIndex = 20
         '
         'lblTireFukaFR
         '
@@ -840,7 +840,7 @@ Partial Class ER130
         Me.TableLayoutPanel7.RowCount = 1
         Me.TableLayoutPanel7.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.TableLayoutPanel7.Size = New System.Drawing.Size(235, 32)
-        Me.TableLayoutPanel7.TabIndex = Me.nenryoShuruiByteValue
+        Me.TableLayoutPanel7.TabIndex = 20
         '
         'Label58
         '

@@ -231,7 +231,7 @@ Partial Public Class ER130
 
             'メッセージ用の右詰め数値ケース
             If targetCtrlTag = 54 Or targetCtrlTag = 55 Or targetCtrlTag = 56 _
-            Or targetCtrlTag = 57 Or targetCtrlTag = 58 Or targetCtrlTag = 59 Or targetCtrlTag = addressByteValue _
+            Or targetCtrlTag = 57 Or targetCtrlTag = 58 Or targetCtrlTag = 59 Or targetCtrlTag = 60 _
             Or targetCtrlTag = 74 Or targetCtrlTag = 77 Or targetCtrlTag = 61 Or targetCtrlTag = 66 Or targetCtrlTag = 67 Or targetCtrlTag = 68 _
             Or targetCtrlTag = 69 Or targetCtrlTag = 70 Or targetCtrlTag = 71 Or targetCtrlTag = 72 Or targetCtrlTag = 73 _
             Or targetCtrlTag = 75 Or targetCtrlTag = 76 Or targetCtrlTag = 78 Or targetCtrlTag = 79 Or targetCtrlTag = 80 Or targetCtrlTag = 81 Or targetCtrlTag = 82 Or targetCtrlTag = 83 Or targetCtrlTag = 84 _
@@ -697,7 +697,7 @@ Partial Public Class ER130
                     pnlWheelbase.Tag = String.Empty
                     result = False
                 ElseIf senderCtrlTag = 54 Or senderCtrlTag = 55 Or senderCtrlTag = 56 _
-                        Or senderCtrlTag = 57 Or senderCtrlTag = 58 Or senderCtrlTag = 59 Or senderCtrlTag = addressByteValue _
+                        Or senderCtrlTag = 57 Or senderCtrlTag = 58 Or senderCtrlTag = 59 Or senderCtrlTag = 60 _
                         Or senderCtrlTag = 74 Or senderCtrlTag = 77 Then
                     ' Each tag in these two W109D groups must also appear in the list in
                     ' kodokaNum_Check_Event. Otherwise its message and its rounding fall out of

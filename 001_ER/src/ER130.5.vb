@@ -685,7 +685,7 @@ Partial Public Class ER130
         If clsCommon.IsNumeric(ctrl.Text) Then
             '10キロ刻みテキストボックス
             If tagNum = 54 Or tagNum = 55 Or tagNum = 56 Or tagNum = 57 Or
-                tagNum = 58 Or tagNum = 59 Or tagNum = addressByteValue Or
+                tagNum = 58 Or tagNum = 59 Or tagNum = 60 Or
                 tagNum = 74 Or tagNum = 77 Then
                 '10の倍数でなければエラー
                 If CDbl(ctrl.Text) Mod 10 <> 0 Then

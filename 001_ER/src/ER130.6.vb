@@ -109,7 +109,7 @@ Partial Public Class ER130
         wkRow(19) = cmbShubetsu.SelectedValue
 
         ' 燃料の種類
-        wkRow(nenryoShuruiByteValue) = cmbYoto.SelectedValue
+        wkRow(20) = cmbYoto.SelectedValue
 
         ' 車体形状
         wkRow(21) = txtShataiKeijoCd.Text
@@ -176,7 +176,7 @@ Partial Public Class ER130
         wkRow(57) = txtCarWeightR.Text
         wkRow(58) = txtCarWeightRF.Text
         wkRow(59) = txtCarWeightRR.Text
-        wkRow(addressByteValue) = txtCarWeightTotal.Text
+        wkRow(60) = txtCarWeightTotal.Text
         wkRow(61) = txtF2HoseiF.Text
         wkRow(62) = lblF2HoseiR.Text
         wkRow(63) = lblF2HoseiTotal.Text

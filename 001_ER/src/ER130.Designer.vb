@@ -711,7 +711,7 @@ Partial Class ER130
         Me.pnlPage1Bottom.Location = New System.Drawing.Point(22, 314)
         Me.pnlPage1Bottom.Name = "pnlPage1Bottom"
         Me.pnlPage1Bottom.Size = New System.Drawing.Size(971, 324)
-        Me.pnlPage1Bottom.TabIndex = nenryoShuruiByteValue
+        Me.pnlPage1Bottom.TabIndex = 20
         '
         'cmbGendokiKatashikiCd
         '
@@ -723,7 +723,7 @@ Partial Class ER130
         Me.cmbGendokiKatashikiCd.Location = New System.Drawing.Point(21, 240)
         Me.cmbGendokiKatashikiCd.MaxLength = 1
         Me.cmbGendokiKatashikiCd.Name = "cmbGendokiKatashikiCd"
-        Me.cmbGendokiKatashikiCd.Size = New System.Drawing.Size(addressByteValue, 24)
+        Me.cmbGendokiKatashikiCd.Size = New System.Drawing.Size(60, 24)
         Me.cmbGendokiKatashikiCd.TabIndex = 31
         Me.cmbGendokiKatashikiCd.Tag = "23"
         Me.cmbGendokiKatashikiCd.Visible = False
@@ -762,7 +762,7 @@ Partial Class ER130
         Me.lblGendokiKatashikiCd.Location = New System.Drawing.Point(290, 241)
         Me.lblGendokiKatashikiCd.Margin = New System.Windows.Forms.Padding(3)
         Me.lblGendokiKatashikiCd.Name = "lblGendokiKatashikiCd"
-        Me.lblGendokiKatashikiCd.Size = New System.Drawing.Size(addressByteValue, 23)
+        Me.lblGendokiKatashikiCd.Size = New System.Drawing.Size(60, 23)
         Me.lblGendokiKatashikiCd.TabIndex = 29
         Me.lblGendokiKatashikiCd.Tag = "25"
         Me.lblGendokiKatashikiCd.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -777,7 +777,7 @@ Partial Class ER130
         Me.lblShadaiNoCd.Location = New System.Drawing.Point(724, 45)
         Me.lblShadaiNoCd.Margin = New System.Windows.Forms.Padding(3)
         Me.lblShadaiNoCd.Name = "lblShadaiNoCd"
-        Me.lblShadaiNoCd.Size = New System.Drawing.Size(addressByteValue, 23)
+        Me.lblShadaiNoCd.Size = New System.Drawing.Size(60, 23)
         Me.lblShadaiNoCd.TabIndex = 500
         Me.lblShadaiNoCd.Tag = "16"
         Me.lblShadaiNoCd.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -820,7 +820,7 @@ Partial Class ER130
         Me.cmbShadaiNoCd.Location = New System.Drawing.Point(457, 44)
         Me.cmbShadaiNoCd.MaxLength = 1
         Me.cmbShadaiNoCd.Name = "cmbShadaiNoCd"
-        Me.cmbShadaiNoCd.Size = New System.Drawing.Size(addressByteValue, 24)
+        Me.cmbShadaiNoCd.Size = New System.Drawing.Size(60, 24)
         Me.cmbShadaiNoCd.TabIndex = 23
         Me.cmbShadaiNoCd.Tag = "14"
         '

@@ -146,9 +146,9 @@ Partial Public Class ER150
         '車名2
         If Not String.IsNullOrEmpty(Me.txtShameiCd2.Text) Then
             '車名コード2
-            wkRow(serialByteValue) = Me.txtShameiCd2.Text
+            wkRow(15) = Me.txtShameiCd2.Text
         Else
-            wkRow(serialByteValue) = String.Empty
+            wkRow(15) = String.Empty
         End If
         If Not String.IsNullOrEmpty(Me.txtShamei2.Text) Then
             '車名2

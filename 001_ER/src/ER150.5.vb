@@ -171,12 +171,11 @@ Partial Public Class ER150
             Exit Sub
         End If
 
-        ' The list is every seventh tag from 8 to 99 (8, 15, 22 … 99). Tag 15 comes through
-        ' serialByteValue, so changing that constant takes it out of the run. These tags are
+        ' The list is every seventh tag from 8 to 99 (8, 15, 22 … 99). These tags are
         ' padded to three digits, so "7" becomes "007" and "-5" becomes "-005". Longer values are
         ' not cut: "1234" stays "1234".
         If controlKinds = 8 _
-         Or controlKinds = serialByteValue _
+         Or controlKinds = 15 _
         Or controlKinds = 22 _
          Or controlKinds = 29 _
          Or controlKinds = 36 _

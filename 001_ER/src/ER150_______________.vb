@@ -195,7 +195,7 @@ Partial Public Class ER150
 
         '車名CD2
         '項番15
-        txtShameiCd2.Text = wkRow(serialByteValue).ToString
+        txtShameiCd2.Text = wkRow(15).ToString
         '車名2
         '項番16
         txtShamei2.Text = wkRow(16).ToString
