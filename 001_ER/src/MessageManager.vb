@@ -194,4 +194,13 @@ Public Class MessageManager
         ' Bypasses the XML and always shows a single OK button.
         Return System.Windows.Forms.MessageBox.Show(strMessage, MsgTitle, System.Windows.Forms.MessageBoxButtons.OK, dispIcon)
     End Function
+    ''' <summary>
+    ''' MessageBox表示（OKボタンのみ、埋込パラメータなし）
+    ''' </summary>
+    ''' <param name="strMsgId">メッセージID</param>
+    ''' <returns>ボタンの種類</returns>
+    Public Shared Function DispMessage(ByVal strMsgId As String) As System.Windows.Forms.DialogResult
+        Return DispMessage(strMsgId, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1)
+    End Function
+
 End Class
