@@ -172,23 +172,9 @@ Friend Class frmShokenScan
         chkRiyu_9.CheckedChanged, _
         chkRiyu_10.CheckedChanged
 
-        Dim chkFlg As Boolean = False
-
         log4.Info("開始")
 
-        For i As Integer = 1 To intButtonCount
-            If DirectCast(pnlRiyu.Controls("chkRiyu_" & i), CheckBox).Checked Then
-                chkFlg = True
-                Exit For
-            End If
-        Next
-
-        ' Confirm needs a ticked code reason, or a ticked free-text button with text entered.
-        If (chkRiyu_99.Checked And 0 < txtRiyu.Text.Length) Or chkFlg Then
-            btnCancelOk.Enabled = True
-        Else
-            btnCancelOk.Enabled = False
-        End If
+        Call setConfirmEnabled()
 
         lblMsg_99.Visible = False
         If chkRiyu_99.Checked Then
@@ -219,7 +205,16 @@ Friend Class frmShokenScan
 
         log4.Info("開始")
 
+        Call setConfirmEnabled()
+
+        log4.Info("終了")
+
+    End Sub
+
+    Private Sub setConfirmEnabled()
+
         Dim chkFlg As Boolean = False
+
         For i As Integer = 1 To intButtonCount
             If DirectCast(pnlRiyu.Controls("chkRiyu_" & i), CheckBox).Checked Then
                 chkFlg = True
@@ -227,13 +222,12 @@ Friend Class frmShokenScan
             End If
         Next
 
+        ' Confirm needs a ticked code reason, or a ticked free-text button with text entered.
         If (chkRiyu_99.Checked And 0 < txtRiyu.Text.Length) Or chkFlg Then
             btnCancelOk.Enabled = True
         Else
             btnCancelOk.Enabled = False
         End If
-
-        log4.Info("終了")
 
     End Sub
 
