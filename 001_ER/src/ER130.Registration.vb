@@ -551,9 +551,9 @@ Partial Public Class ER130
                 txtCarAllWeightRR.Clear() 'クリア
 
                 txtKyoyogendoRF.Clear() 'クリア
-                cmbTireSizeRR.Text = String.Empty 'クリア
-                txtLoadIndexRR.Clear() 'クリア
-                txtSpeedMarkRR.Clear() 'クリア
+                cmbTireSizeRF.Text = String.Empty 'クリア
+                txtLoadIndexRF.Clear() 'クリア
+                txtSpeedMarkRF.Clear() 'クリア
 
                 txtTireSuishoRF.Clear() 'クリア
 

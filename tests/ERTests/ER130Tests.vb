@@ -64,6 +64,12 @@ Public Class ER130Tests
                              Input(f, "txtShataiKeijoCd", "999")
                              state.Add(Ctl(f, "txtShataiKeijo").Enabled.ToString())
                              Input(f, "txtShataiKeijo", "特注車")
+                             ' Two front axles and one rear: the rear tyre is the RR one.
+                             Input(f, "cmbZenjikusu", "2")
+                             Input(f, "cmbKojikusu", "1")
+                             Input(f, "cmbTireSizeRR", "155/65R14")
+                             Input(f, "txtLoadIndexRR", "82")
+                             Input(f, "txtSpeedMarkRR", "S")
                              Press(f, "btnNext")
                              state.Add(Ctl(f, "lblPage").Text & Ctl(f, "pnlPage2").Visible.ToString())
                              Input(f, "txtZencho", "4.5")
@@ -79,8 +85,9 @@ Public Class ER130Tests
         Assert.Matches("ER_\d{14}\.dat$", file)
         Dim items As String() = ReadEntry(file)
         Assert.Equal(132, items.Length)
-        Assert.Equal({"T-100", "12345", "トヨタ", "ABC-1", "1", "1", "1"}, {items(0), items(2), items(3), items(4), items(5), items(6), items(7)})
+        Assert.Equal({"T-100", "12345", "トヨタ", "ABC-1", "1", "2", "1"}, {items(0), items(2), items(3), items(4), items(5), items(6), items(7)})
         Assert.Equal({"001", "トヨタ", "999", "特注車", "4.500", "2.700"}, {items(12), items(13), items(21), items(22), items(30), items(41)})
+        Assert.Equal({"155/65R14", "82", "S"}, {items(104), items(105), items(106)})
         Assert.Equal({"A-001", "A-002", "T-100"}, Listed())
     End Sub
 
