@@ -391,6 +391,8 @@ Friend Class clsHoanHenshu
             strSQL.AppendLine("    On E.JIMUSHO_CODE  = F.JIMUSHO_CODE And H.HENKO_ID = E.HENKO_ID")
             strSQL.AppendLine("    Where F.JIMUSHO_CODE = " + Utility.AddSQuot(strJimushoCode))
             strSQL.AppendLine("    And F.COURSE_ID = " + Utility.AddSQuot(strCourse))
+            ' Of the office's maintenance rows only the latest change (E) is kept.
+            strSQL.AppendLine("    And (H.HENKO_ID Is Null Or E.HENKO_ID Is Not Null)")
 
             strSQL.AppendLine("  ) A")
             strSQL.AppendLine("Order by ORDER_ID")

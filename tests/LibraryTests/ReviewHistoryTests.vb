@@ -125,6 +125,21 @@ Public Class ReviewHistoryTests
         End Try
     End Sub
 
+    ''' <summary>The course's review order follows the office's latest weather change only.</summary>
+    <Fact>
+    Public Sub CourseOrderTakesTheLatestWeatherChange()
+        TestDb.Exec("DELETE FROM T_HOAN_MAINTE WHERE JIMUSHO_CODE = '001'",
+                    "INSERT INTO T_HOAN_MAINTE (JIMUSHO_CODE, HENKO_ID, WEATER) VALUES ('001', 1, 2), ('001', 2, 1)")
+        Try
+            Dim henshu = Activator.CreateInstance(GetType(DBAccess).Assembly.GetType("navi_app.common.clsHoanHenshu"), True)
+            Dim args As Object() = {New DBAccess(TestDb.ConnectionString), "001", "1", Nothing}
+            Assert.True(CBool(henshu.GetType().GetMethod("getCourseShinsajyunInfo", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(henshu, args)))
+            Assert.Equal("1", DirectCast(args(3), DataRow)("WEATER").ToString())
+        Finally
+            TestDb.Exec("DELETE FROM T_HOAN_MAINTE WHERE JIMUSHO_CODE = '001'")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ExhaustNonConformityIsLabelledAsExhaust()
         TestDb.Exec("DELETE FROM T_SHAKEN WHERE JIMUSHO_CODE = '001' AND SHAKEN_ID = 96006",
