@@ -295,8 +295,7 @@ Public Class FtpManager
             Catch oExcept As WebException
                 log4.Warn("エクセプション", oExcept)
                 ' Only a protocol-level 550 reply is taken to mean the directory is missing and
-                ' triggers MKD. Any other WebException is logged and swallowed, and the current
-                ' directory stays unchanged.
+                ' triggers MKD. Any other WebException is passed on to the caller.
                 If (oExcept.Status = WebExceptionStatus.ProtocolError) Then
                     Dim oFtpResponse As System.Net.FtpWebResponse = CType(oExcept.Response, FtpWebResponse)
                     If (oFtpResponse.StatusCode = FtpStatusCode.ActionNotTakenFileUnavailable) Then
@@ -311,7 +310,11 @@ Public Class FtpManager
                         Else
                             m_currentUri = uriTarget
                         End If
+                    Else
+                        Throw
                     End If
+                Else
+                    Throw
                 End If
                 ' After a WebException this Return skips the status check below. The Finally still
                 ' closes both responses.

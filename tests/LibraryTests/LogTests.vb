@@ -74,6 +74,9 @@ Public Class LogTests
             Assert.EndsWith("/made/", ftp.CurrentUri.ToString())
             Dim ex = Assert.Throws(Of ApplicationException)(Sub() ftp.ChangeRemoteDirectory("held"))
             Assert.Contains("held", ex.Message)
+            ' Any other failed listing is passed on and the folder stays as it was.
+            Assert.Throws(Of Net.WebException)(Sub() ftp.ChangeRemoteDirectory("busy"))
+            Assert.EndsWith("/made/", ftp.CurrentUri.ToString())
         End Using
     End Sub
 
