@@ -842,8 +842,7 @@ Public Class ConfigFileManager
             ' XML ファイル読み込み
             Try
                 ' A missing file and malformed XML both land in the Catch and return NG_FILE.
-                ' m_bolLoad keeps its earlier value, so SaveConfigFile refuses to run only if no
-                ' load has ever succeeded.
+                ' initProperties above cleared m_bolLoad, so SaveConfigFile refuses to run.
                 m_xmlDoc.Load(xmlFileName)
 
             Catch ex As Exception
@@ -854,10 +853,8 @@ Public Class ConfigFileManager
                 Return CommonConst.Result.NG_FILE
             End Try
 
-            ' This flag is set as soon as the file parses. The NG_DETAIL returns below do not
-            ' clear it, and neither does a later failed Load. SaveConfigFile checks only this
-            ' flag, so it can still write after a read that failed a section check and reset the
-            ' properties.
+            ' This flag is set as soon as the file parses. The NG_DETAIL returns below clear it
+            ' again through initProperties, so SaveConfigFile writes only after a full read.
             m_bolLoad = True
 
             Dim i As Integer
@@ -1467,6 +1464,7 @@ Public Class ConfigFileManager
         log4.Info("開始")
 
         ' プロパティ情報初期化
+        m_bolLoad = False
         m_strXmlFileName = String.Empty
         m_strDbConnInfo = String.Empty
         m_strResultData = String.Empty

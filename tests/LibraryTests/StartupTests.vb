@@ -34,8 +34,12 @@ Public Class StartupTests
     <Fact>
     Public Sub ConfigReadReturnsCodesAndSavesToTheFileItReads()
         Dim cfg As New ConfigFileManager()
+        ' A read that failed a section check leaves nothing to save.
         WithSetting(Function(t) t.Replace(">1000</KensakuJokenSeigenYoryo>", ">150</KensakuJokenSeigenYoryo>"),
-                    Sub() Assert.Equal(-3L, cfg.ReadConfigFile()))
+                    Sub()
+                        Assert.Equal(-3L, cfg.ReadConfigFile())
+                        Assert.Equal(-2L, cfg.SaveConfigFile())
+                    End Sub)
         WithSetting(Function(t) t.Replace("<Form Name=""FormC903"">", "<Form Name=""FormC901"">"),
                     Sub() Assert.Throws(Of ArgumentException)(Sub() cfg.ReadConfigFile()))
         WithSetting(Function(t) "<AppSettings>", Sub() Assert.Equal(-2L, cfg.ReadConfigFile()))
