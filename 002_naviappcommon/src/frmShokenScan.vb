@@ -49,8 +49,7 @@ Friend Class frmShokenScan
 
             For i As Integer = 1 To BUTTON_COUNT
                 ' Buttons are looked up by the name "chkRiyu_" plus a number, so renaming one
-                ' makes this fail. The Catch below then logs it and the dialog stays partly set
-                ' up.
+                ' makes this fail. The Catch below then logs it and passes it on to the caller.
                 DirectCast(pnlRiyu.Controls("chkRiyu_" & i), CheckBox).Text = ""
                 DirectCast(pnlRiyu.Controls("chkRiyu_" & i), CheckBox).Enabled = False
             Next
@@ -102,6 +101,7 @@ Friend Class frmShokenScan
         Catch ex As Exception
 
             log4.Fatal("エクセプション", ex)
+            Throw
 
         End Try
     End Sub

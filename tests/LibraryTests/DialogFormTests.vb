@@ -167,6 +167,17 @@ Public Class DialogFormTests
         AddHandler Application.Idle, handler
         Dim msgs As String() = Nothing
         Assert.Equal(DialogResult.OK, ShokenDamon.Show(owner, "K350：職権訂正確認", msgs, dba))
+        ' A master that cannot be read reaches the caller instead of a dialog without its reasons.
+        handler = Sub(s, e)
+                      Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Name = "frmShokenScan" AndAlso x.Visible)
+                      If f IsNot Nothing Then f.Close()
+                  End Sub
+        AddHandler Application.Idle, handler
+        Try
+            Assert.Throws(Of DBException)(Function() ShokenDamon.Show(owner, "K350", msgs, New DBAccess(TestDb.ConnectionString.Replace("Database=navi", "Database=none"))))
+        Finally
+            RemoveHandler Application.Idle, handler
+        End Try
         owner.Close()
         Assert.Equal("K350：職権訂正確認|打刻の誤読,入力の誤り,False,False", seen)
         Assert.Equal({"書類の誤記", "その他の理由"}, msgs)
