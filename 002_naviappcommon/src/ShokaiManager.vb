@@ -1739,6 +1739,9 @@ Public Class ShokaiManager
             log4.Fatal("エクセプション", ex)
             Throw ex
         Finally
+            If Not IsNothing(objDba) Then
+                objDba.Close()
+            End If
             log4.Info("終了")
         End Try
     End Function

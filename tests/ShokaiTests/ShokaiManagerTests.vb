@@ -54,7 +54,8 @@ Public Class ShokaiManagerTests
 
     <Fact>
     Public Sub StartShokaiNeedsAChassisSerialOrWholePlate()
-        Dim m As New ShokaiManager With {.Connection = ConnectionString, .Shubetsu = 1, .PortNo = 3}
+        ' A pool of one connection: a lookup that kept its connection would leave none for the next.
+        Dim m As New ShokaiManager With {.Connection = ConnectionString & ";Maximum Pool Size=1;Connection Timeout=5", .Shubetsu = 1, .PortNo = 3}
         Assert.Equal(CommonConst.Result.CANCEL, Run(Function() m.StartShokai("H200", "H400", "H900")))
         m.NoPlateShikyoku = "品川"
         Assert.Equal(CommonConst.Result.CANCEL, Run(Function() m.StartShokai("H200", "H400", "H900")))
